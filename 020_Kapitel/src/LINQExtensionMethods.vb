@@ -1,0 +1,15 @@
+Imports System.Runtime.CompilerServices
+Imports System.Reflection
+
+Module LINQExtensionMethods
+
+<Extension()> _
+Function ToTraceString(query As IQueryable) As String
+    ' Reflection lets any query type be passed. Types without a ToTraceString method yield an
+    ' empty string.
+    Dim traceable = DirectCast(query.GetType().GetMethod("ToTraceString"), MethodInfo)
+    Return If(traceable IsNot Nothing, traceable.Invoke(query, Nothing).ToString(), "")
+End Function
+
+
+End Module
