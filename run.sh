@@ -3,8 +3,8 @@
 # ./run.sh NNN    builds part NNN and starts it under Mono, in the folder where its data lies.
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
-export LANG=de_DE.UTF-8 LC_ALL=de_DE.UTF-8 DISPLAY=${DISPLAY:-:99}
-if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1 && ! pgrep -x Xvfb >/dev/null; then
+export LANG=de_DE.UTF-8 DISPLAY=${DISPLAY:-:99}
+if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1; then
   Xvfb "$DISPLAY" -screen 0 1280x1024x24 >/dev/null 2>&1 &
   sleep 1
 fi

@@ -18,7 +18,7 @@ Public Class Form1
 
         Try
             stream = New MemoryStream()
-            writer = New XmlTextWriter(stream, System.Text.Encoding.Unicode)
+            writer = New XmlTextWriter(stream, New System.Text.UnicodeEncoding(False, False))
 
             'write the DS schema and data as XML
             ds.WriteXml(writer, XmlWriteMode.WriteSchema)

@@ -1,0 +1,88 @@
+Imports System.IO
+
+Public Class Part014Tests
+    Implements IDisposable
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "Part014Tests")
+    Private ReadOnly Before As String = Environment.CurrentDirectory
+
+    Public Sub New()
+        ' The form reads and writes Belege.dat in the current folder.
+        If Directory.Exists(Folder) Then Directory.Delete(Folder, True)
+        Directory.CreateDirectory(Folder)
+        Environment.CurrentDirectory = Folder
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = Before
+    End Sub
+
+    ''' <summary>Belege.dat in the form's layout: count, then Nr, date text, KuNr, total, remark.</summary>
+    Private Shared Sub WriteBelege(ParamArray totals As Decimal())
+        Using w As New BinaryWriter(File.Create("Belege.dat"))
+            w.Write(totals.Length)
+            For i = 0 To totals.Length - 1
+                w.Write(i + 1) : w.Write(CStr(New Date(2026, 12, 1 + i, 9, 30, 0))) : w.Write(4711 + i) : w.Write(totals(i)) : w.Write("Beleg " & (i + 1))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Load_ShowsRowsWithShortDateAndCurrency()
+        WriteBelege(1234.5D, 99D)
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Ui.Click(f, "Button1")
+            Dim g = Ui.Find(Of DataGridView)(f, "DataGridView1")
+            Dim dt = DirectCast(g.DataSource, DataTable)
+            Assert.Equal({4711, 4712}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("KuNr"))))
+            ' The formatted columns are bound by DataPropertyName and carry no Name.
+            Dim cell = Function(name As String) g.Rows(0).Cells.Cast(Of DataGridViewCell).Single(Function(c) c.OwningColumn.DataPropertyName = name).FormattedValue
+            Assert.Equal("01.12.2026", cell("EingangsDatum"))
+            Assert.Equal("1.234,50 €", cell("GesamtNetto"))
+            Assert.Equal("Beleg 1", cell("Bemerkung"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Save_WritesTheRowsBackAsRead()
+        WriteBelege(1234.5D, 99D)
+        Dim before = File.ReadAllBytes("Belege.dat")
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Ui.Click(f, "Button1")
+            File.Delete("Belege.dat")
+            Ui.Click(f, "Button2")
+        End Using
+        Assert.Equal(before, File.ReadAllBytes("Belege.dat"))
+    End Sub
+
+    <Fact>
+    Public Sub Load_AppendsToTheRowsShown()
+        WriteBelege(10D)
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Ui.Click(f, "Button1")
+            Ui.Click(f, "Button1")
+            Dim dt = DirectCast(Ui.Find(Of DataGridView)(f, "DataGridView1").DataSource, DataTable)
+            Assert.Equal(2, dt.Rows.Count)
+            Assert.Equal(New Date(2026, 12, 1, 9, 30, 0), dt.Rows(1)("EingangsDatum"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Clear_EmptiesTheTable()
+        WriteBelege(10D, 20D)
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Ui.Click(f, "Button1")
+            Ui.Click(f, "Button3")
+            Dim g = Ui.Find(Of DataGridView)(f, "DataGridView1")
+            Assert.Equal(0, DirectCast(g.DataSource, DataTable).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Load_WithoutFile_LoadsNothing()
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Ui.Click(f, "Button1")
+            Assert.Equal(0, DirectCast(Ui.Find(Of DataGridView)(f, "DataGridView1").DataSource, DataTable).Rows.Count)
+        End Using
+        Assert.Equal(0, New FileInfo("Belege.dat").Length)
+    End Sub
+End Class
