@@ -34,6 +34,12 @@ Public Class Form1
 
 
     End Sub
+    Private Sub BS_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BSKunden.ListChanged, BSBestellungen.ListChanged
+        ' Mono's BindingSource.AddNew stays on the current item and raises no CurrentChanged for the first one: go to the new item.
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded Then Exit Sub
+        sender.Position = e.NewIndex
+        If sender Is BSKunden Then BSKunden_CurrentChanged(sender, e)
+    End Sub
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             CPersistent.saveObject(_firma, PFAD)
