@@ -84,6 +84,8 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         'erst Datenzuweisung löschen
         DataGridView1.DataSource = Nothing
+        ' The currency column added below is not generated, so it would stay and come twice.
+        DataGridView1.Columns.Clear()
 
         ' Reloading replaces the DataSet and drops any unsaved edits.
         ds = getArtikel()
