@@ -9,14 +9,32 @@ if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1; then
   sleep 1
 fi
 
+# SQL Server stand-in (stubs/SqlServer): built and started unless something already listens on its port, stopped on exit.
+# Windows sign-in (Integrated Security) goes through gss-ntlmssp with the account file NTLM_USER_FILE.
+sqlserver() {
+  local dir="$root/stubs/SqlServer"
+  dotnet build "$dir/SqlServer.vbproj" -nologo -v q
+  export NTLM_USER_FILE="$dir/bin/ntlm_user_file"
+  printf 'WORKGROUP:%s:stand-in\n' "${USER:-$(id -un)}" > "$NTLM_USER_FILE"
+  (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && return
+  (cd "$dir/bin/Debug/net48" && exec mono SqlServer.exe >/dev/null) &
+  trap "kill $! 2>/dev/null" EXIT
+  for _ in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && return; sleep 0.2; done
+}
+
 if [ "${1:-}" = test ]; then
   dotnet build "$root/All.sln" -nologo -v q
-  exec dotnet test "$root/tests/Tests.vbproj" -nologo --no-build
+  sqlserver
+  dotnet test "$root/tests/Tests.vbproj" -nologo --no-build
+  exit
 fi
 
 part=$(cd "$root" && ls -d "${1:?part number, or test}"_* | head -n 1)
 proj=$(ls "$root/$part"/src/*.??proj)
 dotnet build "$proj" -nologo -v q
+case "$part" in
+  003_*|004_*|013_*) sqlserver ;;
+esac
 out="$(dirname "$proj")/bin/Debug/net48"
 cd "$out"
-exec mono "$out/$(basename "${proj%.*}").exe"
+mono "$out/$(basename "${proj%.*}").exe"
