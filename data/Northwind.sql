@@ -177,3 +177,19 @@ WHERE o.ShippedDate BETWEEN @Beginning_Date AND @Ending_Date
 GROUP BY o.ShippedDate, o.OrderID
 ORDER BY o.ShippedDate
 GO
+
+-- The local cache of part 007 synchronises Categories, Customers, Orders and Products through SQL Server change
+-- tracking; its sync adapters also carry each row's LastEditDate and CreationDate.
+ALTER TABLE [Categories] ADD [LastEditDate] datetime NULL
+ALTER TABLE [Categories] ADD [CreationDate] datetime NULL
+ALTER TABLE [Customers] ADD [LastEditDate] datetime NULL
+ALTER TABLE [Customers] ADD [CreationDate] datetime NULL
+ALTER TABLE [Orders] ADD [LastEditDate] datetime NULL
+ALTER TABLE [Orders] ADD [CreationDate] datetime NULL
+ALTER TABLE [Products] ADD [LastEditDate] datetime NULL
+ALTER TABLE [Products] ADD [CreationDate] datetime NULL
+ALTER TABLE [Categories] ENABLE CHANGE_TRACKING
+ALTER TABLE [Customers] ENABLE CHANGE_TRACKING
+ALTER TABLE [Orders] ENABLE CHANGE_TRACKING
+ALTER TABLE [Products] ENABLE CHANGE_TRACKING
+GO

@@ -69,13 +69,10 @@ Friend Module EntityFramework
             While nameAt + 1 < tokens.Count AndAlso tokens(nameAt + 1).Is(".") : nameAt += 2 : End While
             Dim open = nameAt + 1, close = TSql.Close(tokens, open)
             Dim parameters = tokens.GetRange(open, close - open).Where(Function(t) t.Kind = TokenKind.Variable).Select(Function(t) t.Text).ToList()
-            Dim returnsText = tokens(close + 2).Identifier.ToLowerInvariant().Contains("char")
             Dim returnAt = tokens.FindLastIndex(Function(t) t.Is("RETURN"))
             Dim endAt = tokens.FindLastIndex(Function(t) t.Is("END"))
             If returnAt < 0 OrElse endAt < returnAt Then Continue For ' not a scalar function
             Dim expression = tokens.GetRange(returnAt + 1, endAt - returnAt - 1)
-            ' In a function returning text, + joins strings.
-            If returnsText Then expression.Where(Function(t) t.Is("+")).ToList().ForEach(Sub(t) t.Text = "||")
             Dim body = "SELECT " & TSql.Rewrite(expression)
             connection.BindFunction(New SQLiteFunctionAttribute(tokens(nameAt).Identifier, parameters.Count, FunctionType.Scalar), New ScalarFunction(body, parameters))
         Next

@@ -174,6 +174,7 @@ Friend Class Session
     ' ---- requests ----
 
     Private Sub Batch(message As Byte())
+        _notificationRequest = NotificationRequest(message)
         Dim r As New TdsReader(message)
         r.SkipAllHeaders()
         Dim sql = Encoding.Unicode.GetString(message, r.Position, message.Length - r.Position)
@@ -203,6 +204,7 @@ Friend Class Session
     End Sub
 
     Private Sub Rpc(message As Byte())
+        _notificationRequest = NotificationRequest(message)
         Dim r As New TdsReader(message)
         r.SkipAllHeaders()
         Do
@@ -413,6 +415,7 @@ Friend Class Session
 
     ''' <summary>One simple statement: the ones that are not queries by their first words, else a rewritten query.</summary>
     Private Sub Statement(s As List(Of Token), scope As Scope)
+        If Broker(s, scope) Then Return
         Dim first = s(0).Text.ToUpperInvariant(), second = If(s.Count > 1, s(1).Text.ToUpperInvariant(), "")
         Select Case True
             Case first = "SET" AndAlso s.Count > 2 AndAlso s(1).Kind = TokenKind.Variable AndAlso s(2).Is("=")
@@ -445,8 +448,11 @@ Friend Class Session
                 While nameEnd + 1 < s.Count AndAlso s(nameEnd + 1).Is(".") : nameEnd += 2 : End While
                 Catalog.StoreModule(Database, s(nameEnd).Identifier, "CREATE " & TSql.Join(s.Skip(1)))
                 Done(scope, 0, 0, -1)
+            Case ChangeTracking.Applies(s)
+                ChangeTracking.Run(Database, s, Function(e) Evaluate(e, scope), Sub(inner) Statement(inner, scope))
             Case Else
                 Query(TSql.Rewrite(s), scope, first)
+                Notice(s, first)
         End Select
     End Sub
 

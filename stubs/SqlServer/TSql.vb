@@ -71,8 +71,9 @@ Friend Module TSql
 
     ''' <summary>The rewrites, in their order (see the note at the top).</summary>
     Private ReadOnly Rewrites As New List(Of Action(Of List(Of Token))) From {
-        AddressOf NationalStrings, AddressOf SchemaPrefixes, AddressOf TableHints, AddressOf Top,
-        AddressOf Identity, AddressOf MaxLengths, AddressOf GlobalVariables, AddressOf FunctionCalls, AddressOf Concatenation
+        AddressOf NationalStrings, AddressOf SchemaPrefixes, AddressOf TableHints, AddressOf Session.BrokerRewrite, AddressOf Top,
+        AddressOf Identity, AddressOf MaxLengths, AddressOf GlobalVariables, AddressOf FunctionCalls, AddressOf Concatenation,
+        AddressOf ChangeTracking.Rewrite
     }
 
     ''' <summary>One statement's tokens as SQLite text.</summary>
@@ -292,6 +293,10 @@ Friend Module TSql
     End Function
 
     Private Function StartsHere(current As List(Of Token), t As Token) As Boolean
+        ' WITH CHANGE_TRACKING_CONTEXT (...) belongs to the statement after it (ChangeTracking.vb).
+        If current.Count >= 5 AndAlso current(0).Is("WITH") AndAlso current(1).Is("CHANGE_TRACKING_CONTEXT") Then
+            Return current.Count > 5 AndAlso StartsHere(current.Skip(5).ToList(), t)
+        End If
         Dim first = current(0), previous = current(current.Count - 1)
         If previous.Is("UNION", "ALL", "EXCEPT", "INTERSECT", "ON", "FOR", "OF", "AFTER", "AS", ",", "(") Then Return False
         If t.Is("SELECT") AndAlso (first.Is("INSERT") AndAlso Not current.Any(Function(x) x.Is("VALUES")) OrElse first.Is("WITH")) Then Return False

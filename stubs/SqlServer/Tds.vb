@@ -12,6 +12,13 @@ Friend Class TdsChannel
         _stream = stream
     End Sub
 
+    ''' <summary>True when the client has sent more (a cancel while the server waits).</summary>
+    Public ReadOnly Property DataAvailable As Boolean
+        Get
+            Return TypeOf _stream Is NetworkStream AndAlso DirectCast(_stream, NetworkStream).DataAvailable
+        End Get
+    End Property
+
     ''' <summary>The next message (all its packets up to the end-of-message flag); Nothing when the client has gone.</summary>
     Public Function Receive(ByRef type As Byte) As Byte()
         Dim body As New MemoryStream()
