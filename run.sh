@@ -33,7 +33,7 @@ part=$(cd "$root" && ls -d "${1:?part number, or test}"_* | head -n 1)
 proj=$(ls "$root/$part"/src/*.??proj)
 dotnet build "$proj" -nologo -v q
 case "$part" in
-  003_*|004_*|007_*|008_*|013_*|019_*) sqlserver ;;
+  003_*|004_*|007_*|008_*|013_*|019_*|020_*) sqlserver ;;
 esac
 out="$(dirname "$proj")/bin/Debug/net48"
 cd "$out"

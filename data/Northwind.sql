@@ -25,6 +25,7 @@ CREATE TABLE [Suppliers] (
 CREATE TABLE [Products] (
     [ProductID] int IDENTITY(1,1) PRIMARY KEY,
     [ProductName] nvarchar(40) NOT NULL,
+    [EnglishName] nvarchar(40) NULL,
     [SupplierID] int NULL REFERENCES [Suppliers] ([SupplierID]),
     [CategoryID] int NULL REFERENCES [Categories] ([CategoryID]),
     [QuantityPerUnit] nvarchar(20) NULL,

@@ -34,7 +34,7 @@ Public Class NWService
 
         Try
             Return From p In context.Products
-                   Where (p.UnitsInStock > anz)
+                   Where (p.Units_In_Stock > anz)
                    Select p
         Catch ex As Exception
             Throw New ApplicationException("An error occured: {0}", ex)

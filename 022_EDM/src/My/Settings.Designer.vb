@@ -54,9 +54,9 @@ Namespace My
     Friend Module MySettingsProperty
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
-        Friend ReadOnly Property Settings() As My.MySettings
+        Friend ReadOnly Property Settings() As Global.My.MySettings
             Get
-                Return My.MySettings.Default
+                Return Global.My.MySettings.Default
             End Get
         End Property
     End Module
