@@ -104,6 +104,7 @@ Friend Class Session
             If _channel.Receive(type) Is Nothing Then Return False
             user = Environment.UserName
         End If
+        If sspiLength = 0 AndAlso Refused(user) Then Return False
         Dim version = message.Skip(4).Take(4).Reverse().ToArray()
         If version(0) > &H74 Then version = {&H74, 0, 0, 4}
         Try
@@ -416,6 +417,7 @@ Friend Class Session
     ''' <summary>One simple statement: the ones that are not queries by their first words, else a rewritten query.</summary>
     Private Sub Statement(s As List(Of Token), scope As Scope)
         If Broker(s, scope) Then Return
+        If Administer(s, scope) Then Return ' CREATE USER, BACKUP/RESTORE DATABASE, sys.tables, sys.database_principals: Admin.vb
         Dim first = s(0).Text.ToUpperInvariant(), second = If(s.Count > 1, s(1).Text.ToUpperInvariant(), "")
         Select Case True
             Case first = "SET" AndAlso s.Count > 2 AndAlso s(1).Kind = TokenKind.Variable AndAlso s(2).Is("=")

@@ -71,7 +71,8 @@ Friend Module TSql
 
     ''' <summary>The rewrites, in their order (see the note at the top).</summary>
     Private ReadOnly Rewrites As New List(Of Action(Of List(Of Token))) From {
-        AddressOf NationalStrings, AddressOf SchemaPrefixes, AddressOf TableHints, AddressOf Session.BrokerRewrite, AddressOf Top,
+        AddressOf NationalStrings, AddressOf SchemaPrefixes, AddressOf EntityFramework.Rewrite, AddressOf TableHints,
+        AddressOf Session.BrokerRewrite, AddressOf Top,
         AddressOf Identity, AddressOf MaxLengths, AddressOf GlobalVariables, AddressOf FunctionCalls, AddressOf Concatenation,
         AddressOf ChangeTracking.Rewrite
     }
