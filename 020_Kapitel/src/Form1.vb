@@ -32,7 +32,7 @@ Public Class Form1
         For Each objEntry As System.Data.Objects.ObjectStateEntry In ctx.ObjectStateManager.GetObjectStateEntries(EntityState.Added Or EntityState.Deleted Or EntityState.Modified)
             ' Only entries of the Mitglieder set are checked. Entries of other sets pass
             ' unchecked.
-            If (objEntry.EntityKey.EntitySetName = "Mitglieder") Then
+            If (objEntry.EntitySet.Name = "Mitglieder") Then
                 Dim currentMitglieder As Mitglieder = objEntry.Entity
                 If (currentMitglieder.EntityState = EntityState.Added) Then
                     '/// Neues Mitglied hinzugefügt

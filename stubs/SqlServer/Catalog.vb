@@ -6,18 +6,20 @@
 Friend Module Catalog
     Public DataFolder As String = "."
     Public DatabaseFolder As String = "."
+    ' The scripts in DataFolder that are SQL Server databases (the others there are Access and SQLite files).
+    Public Scripts As String() = {}
     Private ReadOnly CreateLock As New Object()
 
     ''' <summary>Names of all databases: the scripts and the SQLite files.</summary>
     Public Function Databases() As List(Of String)
-        Dim names = Directory.GetFiles(DataFolder, "*.sql").Concat(Directory.GetFiles(DatabaseFolder, "*.db3")).
+        Dim names = ScriptFiles().Concat(Directory.GetFiles(DatabaseFolder, "*.db3")).
             Select(Function(f) Path.GetFileNameWithoutExtension(f)).Concat({"master"})
         Return names.Distinct(StringComparer.OrdinalIgnoreCase).OrderBy(Function(n) n).ToList()
     End Function
 
     ''' <summary>An open connection to the database, made from its script first where needed; Nothing if there is no such database.</summary>
     Public Function Open(name As String) As SQLiteConnection
-        Dim script = Directory.GetFiles(DataFolder, "*.sql").FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
+        Dim script = ScriptFiles().FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
         Dim file = Directory.GetFiles(DatabaseFolder, "*.db3").FirstOrDefault(Function(f) Path.GetFileNameWithoutExtension(f).Equals(name, StringComparison.OrdinalIgnoreCase))
         If script Is Nothing AndAlso file Is Nothing AndAlso Not name.Equals("master", StringComparison.OrdinalIgnoreCase) Then Return Nothing
         SyncLock CreateLock
@@ -30,12 +32,17 @@ Friend Module Catalog
         Return Connect(file)
     End Function
 
+    Private Function ScriptFiles() As IEnumerable(Of String)
+        Return Directory.GetFiles(DataFolder, "*.sql").Where(Function(f) Scripts.Contains(Path.GetFileNameWithoutExtension(f), StringComparer.OrdinalIgnoreCase))
+    End Function
+
     Private Function Connect(file As String) As SQLiteConnection
         Dim connection As New SQLiteConnection("Data Source=" & file & ";Default Timeout=30")
         connection.Open()
         Using command As New SQLiteCommand("PRAGMA foreign_keys = ON", connection)
             command.ExecuteNonQuery()
         End Using
+        EntityFramework.BindFunctions(connection)
         Return connection
     End Function
 

@@ -1,6 +1,6 @@
 ' Stand-in for SQL Server: the program. Listens for TDS clients on TCP (1433) and answers the SQL Browser on UDP (1434),
 ' so that "(local)", ".\SQLEXPRESS" and the other configured instance names reach it. Settings: App.config, or Name=Value
-' arguments (Port, BrowserPort, Instances, DataFolder, DatabaseFolder).
+' arguments (Port, BrowserPort, Instances, DataFolder, Databases, DatabaseFolder).
 
 Public Module Listener
     Private Function Setting(args As String(), name As String) As String
@@ -12,6 +12,7 @@ Public Module Listener
         Dim home = AppDomain.CurrentDomain.BaseDirectory
         Catalog.DataFolder = Path.GetFullPath(Path.Combine(home, Setting(args, "DataFolder")))
         Catalog.DatabaseFolder = Path.GetFullPath(Path.Combine(home, Setting(args, "DatabaseFolder")))
+        Catalog.Scripts = Setting(args, "Databases").Split(";"c)
         Dim port = CInt(Setting(args, "Port"))
         Dim tcp As New TcpListener(IPAddress.IPv6Any, port)
         tcp.Server.DualMode = True
