@@ -216,17 +216,6 @@ Public Class Part020Tests
         End Using
     End Sub
 
-    <Fact(Skip:="Load runs while the club query's reader is open: that needs MultipleActiveResultSets, which Mono's SqlClient can't do")>
-    Public Sub WithoutLazyLoading_LoadsEachChairman()
-        Using f = Open()
-            Ui.Click(f, "button18")
-            Assert.Equal("Schachfreunde", Ui.Messages(0))
-            Assert.Equal("Berger", Ui.Messages(1))
-            Assert.Equal("Kegelclub Alle Neune", Ui.Messages(2))
-            Assert.Equal("Ostrowski", Ui.Messages(3))
-        End Using
-    End Sub
-
     <Fact>
     Public Sub ModelFirst_CreatesTheDatabaseAndShowsItsEmptySet()
         Using c As New Kapitel.ProbeModell()
