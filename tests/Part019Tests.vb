@@ -21,11 +21,11 @@ Public Class Part019Tests
         _host.Close()
     End Sub
 
-    ''' <summary>The status code of GET root + path and its JSON answer.</summary>
+    ''' <summary>The status code of GET path (relative to the root) and its JSON answer.</summary>
     Private Function Fetch(ByVal path As String) As Tuple(Of Integer, Dictionary(Of String, Object))
         Dim response As Net.HttpWebResponse
         Try
-            response = CType(Net.WebRequest.Create(_root & path).GetResponse(), Net.HttpWebResponse)
+            response = CType(Net.WebRequest.Create(New Uri(New Uri(_root), path)).GetResponse(), Net.HttpWebResponse)
         Catch ex As Net.WebException When ex.Response IsNot Nothing
             response = CType(ex.Response, Net.HttpWebResponse)
         End Try
@@ -39,6 +39,14 @@ Public Class Part019Tests
         Dim results = CType(CType(answer.Item2("d"), Dictionary(Of String, Object))("results"), ArrayList)
         Return results.Cast(Of Dictionary(Of String, Object)).Select(Function(p) CStr(p("Product_Name")))
     End Function
+
+    ''' <summary>The service's address without the trailing slash is its root too.</summary>
+    <Fact>
+    Public Sub Root_WithoutSlash_ListsTheEntitySets()
+        Dim answer = Fetch("/NWService.svc")
+        Assert.Equal(200, answer.Item1)
+        Assert.Contains("Products", CType(CType(answer.Item2("d"), Dictionary(Of String, Object))("EntitySets"), ArrayList).Cast(Of String))
+    End Sub
 
     <Fact>
     Public Sub Products_ListsTheProducts()

@@ -34,6 +34,13 @@ Public Class Part029Tests
     End Sub
 
     <Fact>
+    Public Sub EmptySql_ShowsTheCommandsError()
+        Using f = Run("")
+            Assert.Equal({"ExecuteNonQuery: Die CommandText-Eigenschaft wurde nicht initialisiert."}, Ui.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Beenden_ClosesTheForm()
         Using f = Run("SELECT * FROM Personal")
             JetFiles.ClickItem(f, "toolStrip1", "ToolStripButton2")

@@ -98,7 +98,7 @@ Namespace System.Data.Services
             Try
                 If context.Request.HttpMethod <> "GET" Then Throw New RequestException(405, "This stand-in serves GET requests only.")
                 _CurrentDataSource = CreateDataSource()
-                Dim segment = Uri.UnescapeDataString(context.Request.Url.AbsolutePath.Substring(New Uri(serviceRoot).AbsolutePath.Length)).Trim("/"c)
+                Dim segment = Uri.UnescapeDataString((context.Request.Url.AbsolutePath & "/").Substring(New Uri(serviceRoot).AbsolutePath.Length)).Trim("/"c)
                 answer = New Dictionary(Of String, Object) From {{"d", Resource(segment, context.Request.QueryString, configuration)}}
             Catch ex As Exception
                 Dim inner = If(TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing, ex.InnerException, ex)

@@ -43,7 +43,10 @@ Public Module EdmResources
         stream.Position = 0
         moduleBuilder.DefineManifestResource(name, stream, ResourceAttributes.Public)
         builder.Save("EdmResources.Manifest.dll")
-        Return Assembly.LoadFrom(Path.Combine(dir, "EdmResources.Manifest.dll"))
+        ' Loaded from its bytes, so that its folder goes at once and nothing stays behind in the temp folder.
+        Dim manifest = Assembly.Load(File.ReadAllBytes(Path.Combine(dir, "EdmResources.Manifest.dll")))
+        Directory.Delete(dir, True)
+        Return manifest
     End Function
 
 End Module

@@ -69,10 +69,14 @@ Namespace Global.System.Data.OleDb
             Return CreateParameter()
         End Function
 
-        ''' <summary>The SQLite command: the k-th marker becomes @Pk and gets the k-th parameter's value.</summary>
-        Private Function ToSQLite() As SQLiteCommand
+        ''' <summary>The SQLite command: the k-th marker becomes @Pk and gets the k-th parameter's value. An empty
+        ''' CommandText is refused, as OLE DB does, naming the calling method.</summary>
+        Private Function ToSQLite(<Runtime.CompilerServices.CallerMemberName> Optional ByVal method As String = "") As SQLiteCommand
             If conn Is Nothing OrElse conn.State <> ConnectionState.Open Then
                 Throw New InvalidOperationException("Die Verbindung ist nicht geöffnet.")
+            End If
+            If String.IsNullOrEmpty(CommandText) Then
+                Throw New InvalidOperationException(method & ": Die CommandText-Eigenschaft wurde nicht initialisiert.")
             End If
             Dim sql As String = CommandText
             If params.Count > 0 Then
