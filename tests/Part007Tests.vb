@@ -172,4 +172,18 @@ Public Class Part007Tests
             Assert.DoesNotContain("Probeartikel", Names(f))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SavedEdit_IsUploadedByABidirectionalSyncAfterADownloadOnlyOne()
+        Remember(6, "UnitsInStock")
+        Using f = Ui.Show(New LokalerCache.Form1())
+            Ui.Click(f, "button1")
+            Row(f, 6).Cells("UnitsInStock").Value = CShort(12)
+            Ui.Click(f, "button2")
+            Ui.Click(f, "button1")
+            Ui.Click(f, "button4")
+            Assert.Equal("TotalChangesDownloaded : 0", Items(f).Last())
+        End Using
+        Assert.Equal(12, CInt(Scalar(Server, "SELECT UnitsInStock FROM Products WHERE ProductID = 6")))
+    End Sub
 End Class

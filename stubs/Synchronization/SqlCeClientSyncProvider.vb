@@ -1,7 +1,8 @@
 ' Stand-in for Sync Framework's SQL Server Compact client provider (SQL Server Compact can't be had here). The local
 ' store is a database on SQL Server (on this machine the SQL Server stand-in), named by the client connection string;
 ' its tables have SQL Server change tracking, from which the local changes are read, as the Compact file tracks them.
-' The client's id and its anchors per table are kept in the tables __syncClient and __syncAnchors of that database.
+' The client's id and its anchors per table are kept in the tables __syncClient and __syncAnchors of that database;
+' a row the sync inserts carries the client's id in the Compact file's tracking column __sysTrackingContext.
 
 Namespace Microsoft.Synchronization.Data.SqlServerCe
     Public Class SqlCeClientSyncProvider
@@ -60,7 +61,9 @@ Namespace Microsoft.Synchronization.Data.SqlServerCe
                 If CStr(change("SYS_CHANGE_OPERATION")) = "D" Then
                     changes.Deletes.Rows.Add(key)
                 Else
-                    Dim row = rows.Rows.Find(key), target = If(CStr(change("SYS_CHANGE_OPERATION")) = "I", changes.Inserts, changes.Updates)
+                    Dim row = rows.Rows.Find(key)
+                    ' A row that the sync inserted here is on the server already: a change of it goes up as an update.
+                    Dim target = If(CStr(change("SYS_CHANGE_OPERATION")) = "I" AndAlso Not ClientId.Equals(row?("__sysTrackingContext")), changes.Inserts, changes.Updates)
                     If row IsNot Nothing Then target.ImportRow(row)
                 End If
             Next
@@ -68,7 +71,7 @@ Namespace Microsoft.Synchronization.Data.SqlServerCe
         End Function
 
         ''' <summary>The server's changes into the local table (all of it anew on the first download), marked as the
-        ''' sync's own so that they are not uploaded again; then the table's anchors.</summary>
+        ''' sync's own so that they are not uploaded again; then the table's received anchor.</summary>
         Friend Overrides Sub ApplyChanges(tableName As String, changes As SyncChanges, session As SyncSession)
             Dim context = ClientId.ToByteArray()
             Dim prefix = ";WITH CHANGE_TRACKING_CONTEXT (@p0) "
@@ -79,10 +82,10 @@ Namespace Microsoft.Synchronization.Data.SqlServerCe
                 Dim parameter = Function(c As String) "@p" & (columns.IndexOf(c) + 1)
                 Dim update = prefix & "UPDATE [" & tableName & "] SET " & String.Join(", ", columns.Except(keys).Select(Function(c) "[" & c & "] = " & parameter(c))) &
                              " WHERE " & String.Join(" AND ", keys.Select(Function(k) "[" & k & "] = " & parameter(k)))
-                Dim insert = prefix & "INSERT INTO [" & tableName & "] (" & String.Join(", ", columns.Select(Function(c) "[" & c & "]")) & ") VALUES (" &
-                             String.Join(", ", columns.Select(parameter)) & ")"
+                Dim insert = prefix & "INSERT INTO [" & tableName & "] (" & String.Join(", ", columns.Select(Function(c) "[" & c & "]")) & ", [__sysTrackingContext]) VALUES (" &
+                             String.Join(", ", columns.Select(parameter)) & ", @p" & (columns.Count + 1) & ")"
                 For Each row As DataRow In rows.Rows
-                    Dim values = {CObj(context)}.Concat(row.ItemArray).ToArray()
+                    Dim values = {CObj(context)}.Concat(row.ItemArray).Concat({CObj(ClientId)}).ToArray()
                     If Execute(update, values) = 0 Then Execute(insert, values)
                 Next
             Next
@@ -91,8 +94,6 @@ Namespace Microsoft.Synchronization.Data.SqlServerCe
                         {CObj(context)}.Concat(keys.Select(Function(k) row(k))).ToArray())
             Next
             SetAnchor(tableName, "ReceivedAnchor", session.NewAnchor)
-            ' What the sync wrote here is not to be uploaded: the next upload starts after it.
-            SetSentAnchor(tableName, Convert.ToInt64(Query("SELECT CHANGE_TRACKING_CURRENT_VERSION()").Rows(0)(0)))
         End Sub
 
         ''' <summary>The key columns of a table: the columns of its change table besides SYS_CHANGE_...</summary>
