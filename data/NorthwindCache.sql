@@ -3,7 +3,7 @@
 -- provider reads the local changes through change tracking and keeps its anchors in tables of its own.
 
 CREATE TABLE [Categories] (
-    [CategoryID] int NOT NULL PRIMARY KEY,
+    [CategoryID] int IDENTITY(1,1) PRIMARY KEY,
     [CategoryName] nvarchar(15) NOT NULL,
     [Description] ntext NULL,
     [Picture] image NULL,
@@ -32,7 +32,7 @@ CREATE TABLE [Customers] (
     [__sysTrackingContext] uniqueidentifier NULL)
 
 CREATE TABLE [Orders] (
-    [OrderID] int NOT NULL PRIMARY KEY,
+    [OrderID] int IDENTITY(1,1) PRIMARY KEY,
     [CustomerID] nchar(5) NULL,
     [EmployeeID] int NULL,
     [OrderDate] datetime NULL,
@@ -53,7 +53,7 @@ CREATE TABLE [Orders] (
     [__sysTrackingContext] uniqueidentifier NULL)
 
 CREATE TABLE [Products] (
-    [ProductID] int NOT NULL PRIMARY KEY,
+    [ProductID] int IDENTITY(1,1) PRIMARY KEY,
     [ProductName] nvarchar(40) NOT NULL,
     [SupplierID] int NULL,
     [CategoryID] int NULL,
