@@ -58,6 +58,17 @@ Public Class Part020Tests
     End Sub
 
     <Fact>
+    Public Sub LoadMembers_RemovesTheClubColumns()
+        Using f = Open()
+            Ui.Click(f, "button2")
+            Dim names = Ui.Find(Of DataGridView)(f, "dataGridView1").Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name).ToList()
+            Assert.Contains("Nachname", names)
+            Assert.DoesNotContain("VereinsVorsitze", names)
+            Assert.DoesNotContain("VereinsMitgliedschaften", names)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AddThreeAndSave_WritesTheMembers()
         Dim before = Count("FROM Mitglieder WHERE Nachname = @p0", "Wiesengrün")
         Using f = Open()
@@ -174,6 +185,31 @@ Public Class Part020Tests
     End Sub
 
     <Fact>
+    Public Sub StateManager_ListsTheNewClubAndItsMembers()
+        Using f = Open()
+            Ui.Click(f, "button6")
+            Ui.Click(f, "button11")
+            Dim lines = Items(f)
+            Assert.Single(lines, "Hinzugefügt: VereinDBEntities.Vereine")
+            Assert.Equal(2, lines.Where(Function(l) l = "Hinzugefügt: VereinDBEntities.Mitglieder").Count())
+            Assert.Contains("Name: VB-Freunde", lines)
+            Assert.Contains("Nachname: Sonnleitner", lines)
+            Assert.Contains("Nachname: Brandauer", lines)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StateManager_ListsADeletedMemberWithoutItsClubLinks()
+        Using f = Open()
+            Dim m = Context(f).Mitglieder.Include("VereinsMitgliedschaften").Where(Function(x) x.Nachname = "Berger").First()
+            Assert.NotEmpty(m.VereinsMitgliedschaften)
+            Context(f).DeleteObject(m)
+            Ui.Click(f, "button11")
+            Assert.Equal({"Gelöscht: VereinDBEntities.Mitglieder.Id = 1", ""}, Items(f))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EntityClient_ReadsSurnamesSortedAndByParameter()
         Using f = Open()
             Ui.Click(f, "Button12")
@@ -214,6 +250,18 @@ Public Class Part020Tests
             Dim names = Cells(f, "dataGridView1", "Name")
             Assert.Contains("Berger, Anna", names)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutLazyLoading_ShowsEachClubAndItsChairman()
+        Dim clubs = Count("FROM Vereine")
+        Dim lastChairman = Scalar("SELECT m.Nachname FROM Vereine v JOIN Mitglieder m ON m.Id = v.Vorsitzender ORDER BY v.Id DESC")
+        Using f = Open()
+            Ui.Click(f, "button18")
+        End Using
+        Assert.Equal({"Schachfreunde", "Berger", "Kegelclub Alle Neune", "Ostrowski"}, Ui.Messages.Take(4))
+        Assert.Equal(2 * clubs, Ui.Messages.Count)
+        Assert.Equal(lastChairman, Ui.Messages.Last())
     End Sub
 
     <Fact>

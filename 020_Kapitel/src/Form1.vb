@@ -53,8 +53,8 @@ Public Class Form1
         Try
             ' Columns.Remove throws if the column is missing, and the empty Catch swallows it. If
             ' the first name is missing, the second removal is skipped too.
-            dataGridView1.Columns.Remove("Vereinsvorsitze")
-            dataGridView1.Columns.Remove("Vereinsmitgliedschaften")
+            dataGridView1.Columns.Remove("VereinsVorsitze")
+            dataGridView1.Columns.Remove("VereinsMitgliedschaften")
         Catch
         End Try
     End Sub
@@ -172,12 +172,12 @@ Public Class Form1
             listBox1.Items.Add("")
         Next
 
-        For Each oseM As System.Data.Objects.ObjectStateEntry In ctx.ObjectStateManager.GetObjectStateEntries(EntityState.Deleted)
+        For Each oseM As System.Data.Objects.ObjectStateEntry In ctx.ObjectStateManager.GetObjectStateEntries(EntityState.Deleted).Where(Function(o) Not o.IsRelationship)
             listBox1.Items.Add("Gelöscht: " & oseM.EntityKey.EntityContainerName & "." & oseM.EntityKey.EntitySetName & "." & oseM.EntityKey.EntityKeyValues.First.Key & " = " & oseM.EntityKey.EntityKeyValues.First.Value)
             listBox1.Items.Add("")
         Next
 
-        For Each oseM As System.Data.Objects.ObjectStateEntry In ctx.ObjectStateManager.GetObjectStateEntries(EntityState.Added)
+        For Each oseM As System.Data.Objects.ObjectStateEntry In ctx.ObjectStateManager.GetObjectStateEntries(EntityState.Added).Where(Function(o) Not o.IsRelationship)
             ' Added entries have only a temporary key with no key values, so no key is printed.
             listBox1.Items.Add("Hinzugefügt: " & oseM.EntityKey.EntityContainerName & "." & oseM.EntityKey.EntitySetName)
             For i As Integer = 0 To oseM.CurrentValues.FieldCount - 1

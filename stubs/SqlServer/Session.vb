@@ -86,8 +86,13 @@ Friend Class Session
         Dim type As Byte
         Dim message = _channel.Receive(type)
         If message IsNot Nothing AndAlso type = &H12 Then
-            ' PRELOGIN answer: VERSION, ENCRYPTION = not supported (no TLS), INSTOPT = ok, MARS = off
-            _channel.Send(4, {0, 0, 16, 0, 6, 1, 0, 22, 0, 1, 2, 0, 23, 0, 1, 4, 0, 24, 0, 1, &HFF, 10, 50, 6, 64, 0, 0, 2, 0, 0})
+            ' PRELOGIN answer: VERSION, ENCRYPTION = not supported (no TLS), INSTOPT = ok, MARS as the client asks
+            Dim mars As Byte = 0
+            For at = 0 To message.Length - 5 Step 5
+                If message(at) = &HFF Then Exit For
+                If message(at) = 4 Then mars = message(message(at + 1) * 256 + message(at + 2))
+            Next
+            _channel.Send(4, {0, 0, 21, 0, 6, 1, 0, 27, 0, 1, 2, 0, 28, 0, 1, 4, 0, 29, 0, 1, &HFF, 10, 50, 6, 64, 0, 0, 2, 0, mars})
             message = _channel.Receive(type)
         End If
         If message Is Nothing OrElse type <> &H10 Then Return False

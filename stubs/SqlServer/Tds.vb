@@ -1,12 +1,36 @@
 ' Stand-in for SQL Server: the TDS protocol (MS-TDS 7.x) as SqlClient speaks it — packets, the tokens the server sends,
 ' and the data types of columns and RPC parameters. No SQL here: Session.vb decides what to send.
 
-''' <summary>TDS packets on one TCP connection: reads whole messages, writes them split into packets.</summary>
+''' <summary>TDS packets on one TCP connection: reads whole messages, writes them split into packets. Under MARS the client
+''' speaks the session multiplexing protocol [MC-SMP] after the login: each session (SID) carries its own TDS messages, and
+''' the answer goes to the session of the request, within the window the client grants.</summary>
 Friend Class TdsChannel
     Public Const PacketSize As Integer = 4096
     Private ReadOnly _stream As Stream
     ''' <summary>Set when a message asks for a connection reset (a pooled connection taken again).</summary>
     Public ResetRequested As Boolean
+    Private _smp As Boolean
+    Private ReadOnly _sessions As New Dictionary(Of Integer, SmpSession)
+    Private _current As SmpSession
+
+    ''' <summary>One SMP session: the TDS bytes received and not yet read, the packets the window holds back.</summary>
+    Private Class SmpSession
+        Public Id As UShort
+        Public ReadOnly Received As New List(Of Byte)
+        Public ReadOnly Waiting As New Queue(Of Byte())
+        Public SeqSent, SeqReceived As UInteger, HighWaterForSend As UInteger = 4
+
+        ''' <summary>The length of the first whole TDS message received (up to its end-of-message packet), else 0.</summary>
+        Public Function MessageLength() As Integer
+            Dim at = 0
+            While at + 8 <= Received.Count AndAlso at + Received(at + 2) * 256 + Received(at + 3) <= Received.Count
+                Dim last = (Received(at + 1) And 1) <> 0
+                at += Received(at + 2) * 256 + Received(at + 3)
+                If last Then Return at
+            End While
+            Return 0
+        End Function
+    End Class
 
     Public Sub New(stream As Stream)
         _stream = stream
@@ -21,29 +45,95 @@ Friend Class TdsChannel
 
     ''' <summary>The next message (all its packets up to the end-of-message flag); Nothing when the client has gone.</summary>
     Public Function Receive(ByRef type As Byte) As Byte()
+        Dim input = If(_smp, NextSmpMessage(Nothing), _stream)
         Dim body As New MemoryStream()
         Do
-            Dim header = ReadExactly(8)
+            Dim header = ReadExactly(input, 8)
             If header Is Nothing Then Return Nothing
+            If Not _smp AndAlso header(0) = &H53 Then
+                _smp = True
+                input = NextSmpMessage(header)
+                header = ReadExactly(input, 8)
+                If header Is Nothing Then Return Nothing
+            End If
             type = header(0)
             If (header(1) And &H18) <> 0 Then ResetRequested = True
             Dim length = header(2) * 256 + header(3)
-            Dim data = ReadExactly(length - 8)
+            Dim data = ReadExactly(input, length - 8)
             If data Is Nothing Then Return Nothing
             body.Write(data, 0, data.Length)
             If (header(1) And 1) <> 0 Then Return body.ToArray()
         Loop
     End Function
 
-    Private Function ReadExactly(count As Integer) As Byte()
+    Private Shared Function ReadExactly(input As Stream, count As Integer) As Byte()
+        If input Is Nothing Then Return Nothing
         Dim buffer(count - 1) As Byte, read = 0
         While read < count
-            Dim n = _stream.Read(buffer, read, count - read)
+            Dim n = input.Read(buffer, read, count - read)
             If n <= 0 Then Return Nothing
             read += n
         End While
         Return buffer
     End Function
+
+    ''' <summary>Reads SMP packets (the first one's first 8 bytes given, if read already) until a session holds a whole
+    ''' TDS message; that session is the one answered. SYN opens a session, FIN closes it (answered with FIN), ACK and
+    ''' DATA move the window for what the server sends; each DATA that leaves a message unfinished is acknowledged.</summary>
+    Private Function NextSmpMessage(start As Byte()) As Stream
+        Do
+            For Each s In _sessions.Values
+                Dim length = s.MessageLength()
+                If length > 0 Then
+                    _current = s
+                    Dim message = s.Received.GetRange(0, length).ToArray()
+                    s.Received.RemoveRange(0, length)
+                    Return New MemoryStream(message)
+                End If
+            Next
+            Dim header = If(start, ReadExactly(_stream, 8)) : start = Nothing
+            Dim rest = ReadExactly(_stream, 8)
+            If header Is Nothing OrElse rest Is Nothing Then Return Nothing
+            header = header.Concat(rest).ToArray()
+            Dim data = ReadExactly(_stream, BitConverter.ToInt32(header, 4) - 16)
+            If data Is Nothing Then Return Nothing
+            Dim flags = header(1), id = BitConverter.ToUInt16(header, 2)
+            If flags = 1 Then _sessions(id) = New SmpSession With {.Id = id}
+            Dim session As SmpSession = Nothing
+            If Not _sessions.TryGetValue(id, session) Then Continue Do
+            If flags = 4 Then
+                SendSmp(session, 4, {})
+                _sessions.Remove(id)
+            ElseIf flags = 2 OrElse flags = 8 Then
+                session.HighWaterForSend = BitConverter.ToUInt32(header, 12)
+                If flags = 8 Then
+                    session.SeqReceived = BitConverter.ToUInt32(header, 8)
+                    session.Received.AddRange(data)
+                    If session.MessageLength() = 0 Then SendSmp(session, 2, {})
+                End If
+                Flush(session)
+            End If
+        Loop
+    End Function
+
+    ''' <summary>Sends the session's held-back TDS packets as far as its window allows.</summary>
+    Private Sub Flush(session As SmpSession)
+        While session.Waiting.Count > 0 AndAlso session.SeqSent < session.HighWaterForSend
+            SendSmp(session, 8, session.Waiting.Dequeue())
+        End While
+        _stream.Flush()
+    End Sub
+
+    ''' <summary>An SMP packet: SYN 1, ACK 2, FIN 4, DATA 8 (which alone counts up the sequence number); the window
+    ''' granted to the client is four packets past the last one received.</summary>
+    Private Sub SendSmp(session As SmpSession, flags As Byte, data As Byte())
+        If flags = 8 Then session.SeqSent += 1UI
+        Dim w As New TdsWriter()
+        w.WriteByte(&H53) : w.WriteByte(flags) : w.WriteUInt16(session.Id) : w.WriteInt32(16 + data.Length)
+        w.WriteBytes(BitConverter.GetBytes(session.SeqSent)) : w.WriteBytes(BitConverter.GetBytes(session.SeqReceived + 4UI))
+        w.WriteBytes(data)
+        _stream.Write(w.Buffer.ToArray(), 0, CInt(w.Buffer.Length))
+    End Sub
 
     Public Sub Send(type As Byte, payload As Byte())
         Dim offset = 0, packetId As Byte = 1
@@ -55,11 +145,11 @@ Friend Class TdsChannel
             packet(2) = CByte((size + 8) >> 8) : packet(3) = CByte((size + 8) And 255)
             packet(6) = packetId : packetId = CByte((packetId + 1) And 255)
             Array.Copy(payload, offset, packet, 8, size)
-            _stream.Write(packet, 0, packet.Length)
+            If _smp Then _current.Waiting.Enqueue(packet) Else _stream.Write(packet, 0, packet.Length)
             offset += size
             If last Then Exit Do
         Loop
-        _stream.Flush()
+        If _smp Then Flush(_current) Else _stream.Flush()
     End Sub
 End Class
 
