@@ -26,8 +26,6 @@ Public Class Part001Tests
             JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorMoveNextItem")
             JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorDeleteItem")
             JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorAddNewItem")
-            ' Mono's BindingSource keeps its position on AddNew: the new row is the last.
-            JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorMoveLastItem")
             JetFiles.Type(f, "TextBox1", "Lena")
             JetFiles.Type(f, "TextBox2", "Neumann")
             JetFiles.Type(f, "TextBox3", "1.2.1990")
@@ -52,6 +50,12 @@ Public Class Part001Tests
             JetFiles.Type(f, "TextBox4", "Chefin")
             JetFiles.ClickItem(f, "BindingNavigator1", "ToolStripButton2")
             Assert.Equal("Vertriebsleiterin", Ui.Find(Of TextBox)(f, "TextBox4").Text)
+            ' Also on a row moved to.
+            JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorMoveNextItem")
+            Dim before = Ui.Find(Of TextBox)(f, "TextBox4").Text
+            JetFiles.Type(f, "TextBox4", "Chefin")
+            JetFiles.ClickItem(f, "BindingNavigator1", "ToolStripButton2")
+            Assert.Equal(before, Ui.Find(Of TextBox)(f, "TextBox4").Text)
         End Using
     End Sub
 End Class

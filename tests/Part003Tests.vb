@@ -11,8 +11,13 @@ Public Class Part003Tests
 
             Ui.Click(f, "Button2")
             Dim subtotal = grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.DataPropertyName = "Subtotal")
-            ' Mono's grid keeps a column added with DisplayIndex 2 behind the one already there (last, not third).
             Assert.Equal("160,86 €", grid.Rows(0).Cells(subtotal.Index).FormattedValue)
+            Assert.Equal(2, subtotal.DisplayIndex)
+
+            ' Connecting again shows the orders as at first.
+            Ui.Click(f, "Button1")
+            grid.Refresh()
+            Assert.Equal(160.86, CDbl(grid.Rows(0).Cells("Subtotal").Value), 6)
         End Using
     End Sub
 

@@ -32,13 +32,6 @@ Public Class Part008Tests
         Return Ui.Find(Of DataGridView)(f, "DataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(name).Value)).ToList()
     End Function
 
-    ''' <summary>The column's values in the table the grid is bound to. After a refresh Mono's grid shows too few rows:
-    ''' its DataView raises no Reset when Fill ends loading into the cleared table.</summary>
-    Private Shared Function BoundColumn(f As Form, name As String) As List(Of String)
-        Dim grid = Ui.Find(Of DataGridView)(f, "DataGridView1")
-        Return DirectCast(grid.DataSource, DataSet).Tables(grid.DataMember).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(name))).ToList()
-    End Function
-
     <Fact>
     Public Sub Connect_FillsGridWithCustomersByCompanyName_AndNoChanges()
         Using f = Ui.Show(New QueryNotifications.Form1())
@@ -56,12 +49,12 @@ Public Class Part008Tests
                 Change("UPDATE dbo.Customers SET ContactName = @p0 WHERE CustomerID = @p1", "Karla Ebert", "BAUMH")
                 Assert.Equal("1 Änderungen sind aufgetreten.", StatusAfterWaiting(f, "1 Änderungen sind aufgetreten."))
                 Assert.Equal({"Type: Change", "Source: Data", "Info: Update"}, Ui.Find(Of ListBox)(f, "ListBox1").Items.Cast(Of String))
-                Assert.Equal("Karla Ebert", BoundColumn(f, "ContactName")(0))
+                Assert.Equal("Karla Ebert", Column(f, "ContactName")(0))
 
                 Change("INSERT INTO dbo.Customers (CustomerID, CompanyName, ContactName) VALUES (@p0, @p1, @p2)", "ZTEST", "Zeitungskiosk", "Ida Kern")
                 Assert.Equal("2 Änderungen sind aufgetreten.", StatusAfterWaiting(f, "2 Änderungen sind aufgetreten."))
                 Assert.Equal("Info: Insert", Ui.Find(Of ListBox)(f, "ListBox1").Items(2))
-                Assert.Equal("Zeitungskiosk", BoundColumn(f, "CompanyName").Last())
+                Assert.Equal("Zeitungskiosk", Column(f, "CompanyName").Last())
             Finally
                 Change("DELETE FROM dbo.Customers WHERE CustomerID = @p0", "ZTEST")
                 Change("UPDATE dbo.Customers SET ContactName = @p0 WHERE CustomerID = @p1", "Karl Ebert", "BAUMH")

@@ -39,6 +39,8 @@ Public Class Part014Tests
             Assert.Equal("01.12.2026", cell("EingangsDatum"))
             Assert.Equal("1.234,50 €", cell("GesamtNetto"))
             Assert.Equal("Beleg 1", cell("Bemerkung"))
+            Assert.Equal(2, g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+            Assert.Equal({"Nr", "EingangsDatum", "KuNr", "GesamtNetto", "Bemerkung"}, g.Columns.Cast(Of DataGridViewColumn).OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.DataPropertyName))
         End Using
     End Sub
 

@@ -57,7 +57,11 @@ Public Class Part023Tests
             Press(bestellungen.AddNewItem)
             Type(f, "TextBox4", "01.02.2024")
             Type(f, "TextBox5", "12,50")
+            ' The grid shows the order's edit at once: it paints the row anew.
+            Dim painted As New List(Of Object)
+            AddHandler Ui.Find(Of DataGridView)(f, "DataGridView1").CellPainting, Sub(s, e) painted.Add(e.FormattedValue)
             Type(f, "TextBox6", "Tische")
+            Assert.Contains("Tische", painted)
             Press(bestellungen.AddNewItem)
             Type(f, "TextBox4", "03.04.2024")
             Type(f, "TextBox6", "Stühle")

@@ -19,6 +19,7 @@ Public Class Part027Tests
             Assert.Equal(5, Artikel(f).Rows.Count)
             Dim price = grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.DataPropertyName = "Einzelpreis")
             Assert.Equal("2,50 €", grid.Rows(0).Cells(price.Index).FormattedValue)
+            Assert.Equal(2, price.DisplayIndex)
         End Using
     End Sub
 

@@ -5,7 +5,7 @@ Public Class Form1
 
     Private da As OleDbDataAdapter = Nothing
     Private dt As DataTable = Nothing
-    Private bs As New BindingSource()
+    Private WithEvents bs As New BindingSource()
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Dim con As New OleDbConnection( _
@@ -87,5 +87,15 @@ Public Class Form1
       Handles ToolStripButton2.Click
         ' Discards only the current row's uncommitted edit.
         bs.CancelEdit()
+    End Sub
+
+    Private Sub bs_CurrentChanged(ByVal sender As Object, ByVal e As EventArgs) Handles bs.CurrentChanged
+        ' Mono's CurrencyManager begins the current row's edit only on the first row (.NET on every move), which the undo arrow needs.
+        If TypeOf bs.Current Is DataRowView Then CType(bs.Current, DataRowView).BeginEdit()
+    End Sub
+
+    Private Sub bs_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles bs.ListChanged
+        ' Mono's BindingSource.AddNew stays on the current row: go to the new one.
+        If e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded Then bs.Position = e.NewIndex
     End Sub
 End Class

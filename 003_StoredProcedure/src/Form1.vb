@@ -37,6 +37,8 @@ Public Class Form1
         DataOrdersAdapter.Fill(DataOrdersDataset, "SalesByDate")
         DataOrdersConnect.Close()
 
+        ' Mono keeps a column added by Button2 while the rows get one cell fewer, and its painting fails.
+        Me.DataGridView1.Columns.Clear()
         Me.DataGridView1.DataSource = DataOrdersDataset
         ' Must match the table name given to Fill.
         Me.DataGridView1.DataMember = "SalesByDate"
@@ -70,8 +72,8 @@ Public Class Form1
         ' Specify the display order in the DataGridView.
         Column1.DisplayIndex = 2
 
-        ' Add the column.
-        DataGridView1.Columns.Add(Column1)
+        ' Add the column, at its place: Mono's grid puts a column added with a taken DisplayIndex behind the one there.
+        DataGridView1.Columns.Insert(2, Column1)
 
     End Sub
 

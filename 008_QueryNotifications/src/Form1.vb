@@ -62,6 +62,8 @@ Public Class Form1
     Private Sub getData()
 
         ' zuerst das Dataset leeren
+        ' Mono's grid misses the table's reset while bound, and stays empty: unbind it, the lines after Fill bind it again.
+        DataGridView1.DataSource = Nothing
         ds.Clear()
 
         ' Vorhandene Datenabhängigkeit löschen

@@ -69,6 +69,9 @@ Public Class Form1
         Dim n As Integer
         ' OpenOrCreate leaves a missing file empty, so a zero length means there is nothing to
         ' load.
+        ' Mono's grid loses a row when the first Rows.Add puts it into its new row: no new row while loading.
+        Dim addRows As Boolean = DataGridView1.AllowUserToAddRows
+        DataGridView1.AllowUserToAddRows = False
         If fs.Length > 0 Then
             n = bre.ReadInt32()
             For i As Integer = 1 To n
@@ -84,6 +87,7 @@ Public Class Form1
                 dt.Rows.Add(r)
             Next i
         End If
+        DataGridView1.AllowUserToAddRows = addRows
         bre.Close()
         fs.Close()
 
@@ -105,7 +109,8 @@ Public Class Form1
         c1.DefaultCellStyle.Format = "d"
         c1.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         c1.DisplayIndex = 1
-        dgv.Columns.Add(c1)
+        ' Inserted at its place: Mono's grid puts a column added with a taken DisplayIndex behind the one there.
+        dgv.Columns.Insert(1, c1)
 
         dgv.Columns.Remove("GesamtNetto")
         Dim c2 As New DataGridViewTextBoxColumn
@@ -116,7 +121,7 @@ Public Class Form1
         c2.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         c2.DefaultCellStyle.Font = New Font(DataGridView1.Font, FontStyle.Bold)
         c2.DisplayIndex = 3
-        dgv.Columns.Add(c2)
+        dgv.Columns.Insert(3, c2)
 
     End Sub
 

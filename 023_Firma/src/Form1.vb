@@ -40,6 +40,10 @@ Public Class Form1
         sender.Position = e.NewIndex
         If sender Is BSKunden Then BSKunden_CurrentChanged(sender, e)
     End Sub
+    Private Sub Bestellung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.Validated, TextBox5.Validated, TextBox6.Validated
+        ' Mono's BindingSource does not watch the current order's properties: show the edit in the grid now.
+        BSBestellungen.ResetCurrentItem()
+    End Sub
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             CPersistent.saveObject(_firma, PFAD)

@@ -138,7 +138,8 @@ Public Class Form1
         dgvtcPreis.DefaultCellStyle.Font = New Font(DataGridView1.Font, FontStyle.Bold)
         ' Puts the price column back in third place, after ArtikelNr and Artikelname.
         dgvtcPreis.DisplayIndex = 2
-        dgv.Columns.Add(dgvtcPreis)
+        ' Inserted at its place: Mono's grid puts a column added with a taken DisplayIndex behind the one there.
+        dgv.Columns.Insert(2, dgvtcPreis)
 
     End Sub
 
