@@ -83,9 +83,12 @@ Public Class Part009Tests
             Dim t = Shown(f)
             t.Rows(0)("Vorname") = "Anne"
             t.Rows(1).Delete()
-            t.Rows.Add(Nothing, "Carl", "Neu", "040 123")
+            Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+            Ui.TypeNewRow(grid, "Vorname=Carl", "Nachname=Neu", "Telefon=040 123")
+            Ui.TypeNewRow(grid, "Vorname=Dora", "Nachname=Dorn")
+            grid.CurrentCell = grid.Rows(0).Cells(0)
             Ui.Click(f, "button5")
-            Assert.Equal("Anne,Carl", Sql("SELECT group_concat(Vorname) FROM (SELECT Vorname FROM kunden ORDER BY Id)"))
+            Assert.Equal("Anne,Carl,Dora", Sql("SELECT group_concat(Vorname) FROM (SELECT Vorname FROM kunden ORDER BY Id)"))
             Assert.Equal("040 123", Sql("SELECT Telefon FROM kunden WHERE Nachname = @p0", "Neu"))
         End Using
     End Sub

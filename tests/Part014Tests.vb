@@ -55,6 +55,25 @@ Public Class Part014Tests
     End Sub
 
     <Fact>
+    Public Sub RowsTypedIntoGrid_AreSavedToTheFile()
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Dim g = Ui.Find(Of DataGridView)(f, "DataGridView1")
+            Ui.TypeNewRow(g, "KuNr=4711", "GesamtNetto=12,50", "Bemerkung=erste")
+            Ui.TypeNewRow(g, "KuNr=4712", "Bemerkung=zweite")
+            Ui.TypeNewRow(g, "Bemerkung=dritte", "KuNr=4713")
+            g.CurrentCell = g.Rows(0).Cells(0)
+            Ui.Click(f, "Button2")
+        End Using
+        Using r As New BinaryReader(File.OpenRead("Belege.dat"))
+            Assert.Equal(3, r.ReadInt32())
+            For Each row In {"0 4711 12,50 erste", "1 4712 0 zweite", "2 4713 0 dritte"}
+                Dim nr = r.ReadInt32(), datum = r.ReadString()
+                Assert.Equal(row, String.Join(" ", nr, r.ReadInt32(), r.ReadDecimal(), r.ReadString()))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Load_AppendsToTheRowsShown()
         WriteBelege(10D)
         Using f = Ui.Show(New DataTableBinaryFile.Form1())

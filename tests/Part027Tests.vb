@@ -28,13 +28,16 @@ Public Class Part027Tests
             Dim t = Artikel(f)
             t.Select("Artikelname = 'Honig'")(0)("Einzelpreis") = 7.25D
             t.Select("Artikelname = 'Zwieback'")(0).Delete()
-            t.Rows.Add(Nothing, "Tee", 4.4D, 12)
+            Dim grid = Ui.Find(Of DataGridView)(f, "DataGridView1")
+            Ui.TypeNewRow(grid, "Artikelname=Tee", "Einzelpreis=4,40", "Mindestbestand=12")
+            grid.CurrentCell = grid.Rows(0).Cells(0)
             Ui.Click(f, "Button2")
             Assert.Equal({"Datenbank wurde aktualisiert!"}, Ui.Messages)
             Ui.Click(f, "Button1")
             t = Artikel(f)
             Assert.Equal({"Apfelsaft", "Bergkäse", "Honig", "Kaffee", "Tee"}, t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Artikelname"))))
             Assert.Equal(7.25D, t.Select("Artikelname = 'Honig'")(0)("Einzelpreis"))
+            Assert.Equal(4.4D, t.Select("Artikelname = 'Tee'")(0)("Einzelpreis"))
             Assert.Equal(6L, t.Select("Artikelname = 'Tee'")(0)("ArtikelNr"))
         End Using
     End Sub

@@ -38,4 +38,19 @@ Public Module Ui
         Find(Of Button)(form, name).PerformClick()
         Application.DoEvents()
     End Sub
+
+    ''' <summary>Types a new row as a user does: into the new row ("*"), then each cell given as "DataPropertyName=value" in turn.</summary>
+    Public Sub TypeNewRow(grid As DataGridView, ParamArray cells As String())
+        grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(0)
+        Application.DoEvents()
+        Dim row = grid.CurrentCell.RowIndex
+        For Each c In cells
+            Dim nv = c.Split({"="c}, 2)
+            grid.CurrentCell = grid.Rows(row).Cells.Cast(Of DataGridViewCell).Single(Function(x) x.OwningColumn.DataPropertyName = nv(0))
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = nv(1)
+            grid.EndEdit()
+            Application.DoEvents()
+        Next
+    End Sub
 End Module

@@ -81,6 +81,7 @@ Partial Class Form1
         Me.dataGridView1.Name = "dataGridView1"
         Me.dataGridView1.Size = New System.Drawing.Size(808, 387)
         Me.dataGridView1.TabIndex = 8
+        MonoGridNewRow.Attach(Me.dataGridView1)
         '
         'button1
         '

@@ -78,6 +78,7 @@ Partial Class Form1
         Me.dataGridView1.Name = "dataGridView1"
         Me.dataGridView1.Size = New System.Drawing.Size(592, 276)
         Me.dataGridView1.TabIndex = 11
+        MonoGridNewRow.Attach(Me.dataGridView1)
         '
         'button3
         '

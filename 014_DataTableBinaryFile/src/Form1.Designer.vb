@@ -33,6 +33,7 @@ Partial Class Form1
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.Size = New System.Drawing.Size(496, 160)
         Me.DataGridView1.TabIndex = 0
+        MonoGridNewRow.Attach(Me.DataGridView1)
         '
         'Button1
         '

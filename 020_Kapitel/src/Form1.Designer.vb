@@ -157,6 +157,7 @@ Partial Class Form1
         Me.dataGridView1.Name = "dataGridView1"
         Me.dataGridView1.Size = New System.Drawing.Size(535, 158)
         Me.dataGridView1.TabIndex = 16
+        MonoGridNewRow.Attach(Me.dataGridView1)
         '
         'button2
         '

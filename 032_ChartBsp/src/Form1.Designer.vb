@@ -62,6 +62,7 @@ Partial Class Form1
         Me.dataGridView1.Name = "dataGridView1"
         Me.dataGridView1.Size = New System.Drawing.Size(542, 227)
         Me.dataGridView1.TabIndex = 2
+        MonoGridNewRow.Attach(Me.dataGridView1)
         '
         'jahrDataGridViewTextBoxColumn
         '

@@ -1,0 +1,94 @@
+' MonoGridNewRow: lets a user type new rows into a bound DataGridView under Mono; on .NET it does nothing.
+' Why: Mono's grid (6.8) adds a row through the CurrencyManager twice on entering the new row ("*") and commits the first
+' empty, takes a new row as finished after its first edited cell, and shows a committed row twice. So under Mono the grid's
+' own new row is switched off on entering "*": one AddNew on the grid's CurrencyManager, "*" shown again once the pending
+' item's required values are set; a pending item left for another row is committed when complete, else cancelled.
+' Each form hooks it with one line: MonoGridNewRow.Attach(grid).
+Imports System.ComponentModel
+Imports System.Reflection
+
+Friend Class MonoGridNewRow
+    Private ReadOnly Grid As DataGridView
+    Private Pending As Object
+    Private Busy As Boolean
+    Private Entered As Integer = -1
+
+    Public Shared Sub Attach(grid As DataGridView)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Dim hook As New MonoGridNewRow(grid)
+    End Sub
+
+    Private Sub New(grid As DataGridView)
+        Me.Grid = grid
+        AddHandler grid.RowEnter, AddressOf RowEnter
+        AddHandler grid.CurrentCellChanged, AddressOf CurrentCellChanged
+        AddHandler grid.RowLeave, AddressOf RowLeave
+        AddHandler grid.CellEndEdit, Sub() If Pending IsNot Nothing Then grid.AllowUserToAddRows = Complete()
+        AddHandler grid.EditingControlShowing, Sub(s, e) AddHandler e.Control.PreviewKeyDown, AddressOf KeyDown
+        AddHandler grid.DataSourceChanged, Sub() Pending = Nothing
+    End Sub
+
+    Private ReadOnly Property Manager As CurrencyManager
+        Get
+            Return CType(Grid.BindingContext(Grid.DataSource, Grid.DataMember), CurrencyManager)
+        End Get
+    End Property
+
+    ''' <summary>Entering "*": the grid's new row off, one item added (committing the one left), the cell back in its column.
+    ''' The pending item left for another row: the CurrencyManager committed it if complete (shown once after a Refresh), else it is cancelled.</summary>
+    Private Sub RowEnter(sender As Object, e As DataGridViewCellEventArgs)
+        If Busy OrElse Grid.DataSource Is Nothing Then Return
+        If Grid.AllowUserToAddRows AndAlso e.RowIndex = Grid.NewRowIndex Then
+            Entered = e.ColumnIndex
+        ElseIf Pending IsNot Nothing AndAlso Manager.List.IndexOf(Pending) <> e.RowIndex Then
+            If Complete() Then
+                Grid.BeginInvoke(New MethodInvoker(Sub() Refresh(Grid.CurrentCellAddress)))
+            ElseIf TypeOf Pending Is IEditableObject Then
+                DirectCast(Pending, IEditableObject).CancelEdit()
+            Else
+                DirectCast(Manager.List, ICancelAddNew).CancelNew(Manager.List.IndexOf(Pending))
+            End If
+            Pending = Nothing
+            Grid.AllowUserToAddRows = True
+        End If
+    End Sub
+
+    Private Sub CurrentCellChanged(sender As Object, e As EventArgs)
+        If Busy OrElse Entered < 0 Then Return
+        Busy = True
+        Try
+            Grid.AllowUserToAddRows = False
+            Manager.AddNew()
+            Pending = Manager.Current
+            Manager.Refresh()
+            Grid.CurrentCell = Grid.Rows(Manager.Position).Cells(Entered)
+        Finally
+            Busy = False
+            Entered = -1
+        End Try
+    End Sub
+
+    Private Sub Refresh(at As Point)
+        Manager.Refresh()
+        If at.Y >= 0 AndAlso at.Y < Grid.Rows.Count Then Grid.CurrentCell = Grid.Rows(at.Y).Cells(at.X)
+    End Sub
+
+    ''' <summary>An incomplete pending item left: the CurrencyManager must not commit it on a change of row (it would throw).</summary>
+    Private Sub RowLeave(sender As Object, e As DataGridViewCellEventArgs)
+        If Busy OrElse Pending Is Nothing OrElse Complete() OrElse Manager.List.IndexOf(Pending) <> e.RowIndex Then Return
+        GetType(CurrencyManager).GetField("listposition", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Manager, -1)
+    End Sub
+
+    ''' <summary>Enter, Down, or Tab from the last column, in the pending row: the cell committed first, so "*" shows when complete.</summary>
+    Private Sub KeyDown(sender As Object, e As PreviewKeyDownEventArgs)
+        If Pending IsNot Nothing AndAlso (e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Down OrElse
+            e.KeyCode = Keys.Tab AndAlso Grid.CurrentCell.OwningColumn.DisplayIndex = Grid.Columns.Count - 1) Then Grid.EndEdit()
+    End Sub
+
+    ''' <summary>Whether each value the pending item requires (NOT NULL column, non-nullable entity property) is set.</summary>
+    Private Function Complete() As Boolean
+        Dim row = TryCast(Pending, DataRowView)
+        If row IsNot Nothing Then Return row.Row.Table.Columns.Cast(Of DataColumn).All(Function(c) c.AllowDBNull OrElse Not row.Row.IsNull(c))
+        Return Pending.GetType().GetProperties().All(Function(p) p.GetValue(Pending) IsNot Nothing OrElse
+            Not p.GetCustomAttributes(True).Any(Function(a) a.GetType().Name = "EdmScalarPropertyAttribute" AndAlso Not CallByName(a, "IsNullable", CallType.Get)))
+    End Function
+End Class
