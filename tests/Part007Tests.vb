@@ -111,6 +111,20 @@ Public Class Part007Tests
     End Sub
 
     <Fact>
+    Public Sub ProductTypedIntoGrid_IsStoredInTheCache()
+        Using f = Ui.Show(New LokalerCache.Form1())
+            Ui.Click(f, "button1")
+            Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+            Ui.TypeNewRow(grid, "ProductName=Gerstensaft", "UnitPrice=3,20")
+            grid.CurrentCell = grid.Rows(0).Cells(0)
+            Application.DoEvents()
+            Ui.Click(f, "button2")
+        End Using
+        Assert.Equal(3.2D, CDec(Scalar(Client, "SELECT UnitPrice FROM Products WHERE ProductName = @p0", "Gerstensaft")))
+        Run(Client, "DELETE FROM Products WHERE ProductName = @p0", "Gerstensaft")
+    End Sub
+
+    <Fact>
     Public Sub Bidirectional_UploadsTheEdit_DownloadsNothingBack_AndReloads()
         Remember(3, "UnitPrice")
         Using f = Ui.Show(New LokalerCache.Form1())

@@ -93,6 +93,27 @@ Public Class Part020Tests
     End Sub
 
     <Fact>
+    Public Sub MembersTypedIntoGrid_PeterRefused_OthersSaved()
+        Dim before = Count("FROM Mitglieder WHERE Nachname = @p0", "Ott")
+        For Each name In {"Peter", "Eva"}
+            Using f = Open()
+                Ui.Click(f, "button2")
+                Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+                Ui.TypeNewRow(grid, "Vorname=" & name, "Nachname=Ott")
+                grid.CurrentCell = grid.Rows(0).Cells(0)
+                Application.DoEvents()
+                If name = "Peter" Then
+                    Assert.Equal("Peter wollen wir nicht ...", Assert.Throws(Of InvalidOperationException)(Sub() Ui.Click(f, "button3")).Message)
+                Else
+                    Ui.Click(f, "button3")
+                End If
+            End Using
+        Next
+        Assert.Equal(before + 1, Count("FROM Mitglieder WHERE Nachname = @p0", "Ott"))
+        Assert.Equal(0, Count("FROM Mitglieder WHERE Vorname = @p0", "Peter"))
+    End Sub
+
+    <Fact>
     Public Sub Member_RefusesASurnameUnderThreeLetters()
         Dim ex = Assert.Throws(Of Exception)(Sub() Kapitel.Mitglieder.CreateMitglieder(0, "Al", "Bo"))
         Assert.Equal("Geben Sie einen Nachnamen ein!", ex.Message)
