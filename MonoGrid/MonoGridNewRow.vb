@@ -12,6 +12,7 @@ Friend Class MonoGridNewRow
     Private Pending As Object
     Private Busy As Boolean
     Private Entered As Integer = -1
+    Private Typed As Boolean
 
     Public Shared Sub Attach(grid As DataGridView)
         If Type.GetType("Mono.Runtime") IsNot Nothing Then Dim hook As New MonoGridNewRow(grid)
@@ -22,7 +23,10 @@ Friend Class MonoGridNewRow
         AddHandler grid.RowEnter, AddressOf RowEnter
         AddHandler grid.CurrentCellChanged, AddressOf CurrentCellChanged
         AddHandler grid.RowLeave, AddressOf RowLeave
-        AddHandler grid.CellEndEdit, Sub() If Pending IsNot Nothing Then grid.AllowUserToAddRows = Complete()
+        AddHandler grid.CellEndEdit, Sub()
+                                         Typed = True
+                                         If Pending IsNot Nothing Then grid.AllowUserToAddRows = Complete()
+                                     End Sub
         AddHandler grid.EditingControlShowing, Sub(s, e) AddHandler e.Control.PreviewKeyDown, AddressOf KeyDown
         AddHandler grid.DataSourceChanged, Sub() Pending = Nothing
     End Sub
@@ -59,6 +63,7 @@ Friend Class MonoGridNewRow
             Grid.AllowUserToAddRows = False
             Manager.AddNew()
             Pending = Manager.Current
+            Typed = False
             Manager.Refresh()
             Grid.CurrentCell = Grid.Rows(Manager.Position).Cells(Entered)
         Finally
@@ -78,14 +83,18 @@ Friend Class MonoGridNewRow
         GetType(CurrencyManager).GetField("listposition", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Manager, -1)
     End Sub
 
-    ''' <summary>Enter, Down, or Tab from the last column, in the pending row: the cell committed first, so "*" shows when complete.</summary>
+    ''' <summary>Enter, Down, or Tab from the last column, in the pending row: the cell committed first (which detaches the editing
+    ''' control and so ends the key), then on into "*" if that shows now, the row being complete.</summary>
     Private Sub KeyDown(sender As Object, e As PreviewKeyDownEventArgs)
-        If Pending IsNot Nothing AndAlso (e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Down OrElse
-            e.KeyCode = Keys.Tab AndAlso Grid.CurrentCell.OwningColumn.DisplayIndex = Grid.Columns.Count - 1) Then Grid.EndEdit()
+        Dim last = Grid.CurrentCell.OwningColumn.DisplayIndex = Grid.Columns.Count - 1
+        If Pending Is Nothing OrElse Not (e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.Tab AndAlso last) Then Return
+        Dim column = If(e.KeyCode = Keys.Tab, Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.DisplayIndex = 0).Index, Grid.CurrentCell.ColumnIndex)
+        If Grid.EndEdit() AndAlso Grid.AllowUserToAddRows Then Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells(column)
     End Sub
 
-    ''' <summary>Whether each value the pending item requires (NOT NULL column, non-nullable entity property) is set.</summary>
+    ''' <summary>Whether a value was typed into the pending item and each one it requires (NOT NULL column, non-nullable entity property) is set.</summary>
     Private Function Complete() As Boolean
+        If Not Typed Then Return False
         Dim row = TryCast(Pending, DataRowView)
         If row IsNot Nothing Then Return row.Row.Table.Columns.Cast(Of DataColumn).All(Function(c) c.AllowDBNull OrElse Not row.Row.IsNull(c))
         Return Pending.GetType().GetProperties().All(Function(p) p.GetValue(Pending) IsNot Nothing OrElse
