@@ -27,8 +27,14 @@ Friend Class MonoGridNewRow
                                          Typed = True
                                          If Pending IsNot Nothing Then grid.AllowUserToAddRows = Complete()
                                      End Sub
-        AddHandler grid.EditingControlShowing, Sub(s, e) AddHandler e.Control.PreviewKeyDown, AddressOf KeyDown
-        AddHandler grid.DataSourceChanged, Sub() Pending = Nothing
+        AddHandler grid.EditingControlShowing, Sub(s, e)
+                                                   RemoveHandler e.Control.PreviewKeyDown, AddressOf KeyDown
+                                                   AddHandler e.Control.PreviewKeyDown, AddressOf KeyDown
+                                               End Sub
+        AddHandler grid.DataSourceChanged, Sub()
+                                               If Pending IsNot Nothing Then grid.AllowUserToAddRows = True
+                                               Pending = Nothing
+                                           End Sub
     End Sub
 
     Private ReadOnly Property Manager As CurrencyManager
