@@ -31,10 +31,14 @@ Friend Class MonoGridNewRow
                                                    RemoveHandler e.Control.PreviewKeyDown, AddressOf KeyDown
                                                    AddHandler e.Control.PreviewKeyDown, AddressOf KeyDown
                                                End Sub
-        AddHandler grid.DataSourceChanged, Sub()
-                                               If Pending IsNot Nothing Then grid.AllowUserToAddRows = True
-                                               Pending = Nothing
-                                           End Sub
+        AddHandler grid.DataSourceChanged, Sub() Drop()
+        AddHandler grid.RowsRemoved, Sub() If Not Busy AndAlso Pending IsNot Nothing AndAlso (grid.DataSource Is Nothing OrElse Manager.List.IndexOf(Pending) < 0) Then Drop()
+    End Sub
+
+    ''' <summary>The pending item gone with the list (rebound, cleared): "*" back.</summary>
+    Private Sub Drop()
+        If Pending IsNot Nothing Then Grid.AllowUserToAddRows = True
+        Pending = Nothing
     End Sub
 
     Private ReadOnly Property Manager As CurrencyManager
