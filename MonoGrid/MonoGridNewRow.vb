@@ -47,8 +47,8 @@ Friend Class MonoGridNewRow
         End Get
     End Property
 
-    ''' <summary>Entering "*": the grid's new row off, one item added (committing the one left), the cell back in its column.
-    ''' The pending item left for another row: the CurrencyManager committed it if complete (shown once after a Refresh), else it is cancelled.</summary>
+    ''' <summary>Entering "*": noted for CurrentCellChanged. The pending item left for another row: the CurrencyManager committed
+    ''' it if complete (shown once again after a Refresh), else it is cancelled.</summary>
     Private Sub RowEnter(sender As Object, e As DataGridViewCellEventArgs)
         If Busy OrElse Grid.DataSource Is Nothing Then Return
         If Grid.AllowUserToAddRows AndAlso e.RowIndex = Grid.NewRowIndex Then
@@ -66,6 +66,8 @@ Friend Class MonoGridNewRow
         End If
     End Sub
 
+    ''' <summary>The add for "*" entered, done here: the grid's own add follows this event unless its new row is off, and its move
+    ''' still needs the cell entered while RowEnter runs.</summary>
     Private Sub CurrentCellChanged(sender As Object, e As EventArgs)
         If Busy OrElse Entered < 0 Then Return
         Busy = True
@@ -87,7 +89,8 @@ Friend Class MonoGridNewRow
         If at.Y >= 0 AndAlso at.Y < Grid.Rows.Count Then Grid.CurrentCell = Grid.Rows(at.Y).Cells(at.X)
     End Sub
 
-    ''' <summary>An incomplete pending item left: the CurrencyManager must not commit it on a change of row (it would throw).</summary>
+    ''' <summary>An incomplete pending item left: Mono's CurrencyManager commits the current item on any change of position (which
+    ''' would throw or save it empty), unless its position is -1; the item is cancelled in RowEnter instead.</summary>
     Private Sub RowLeave(sender As Object, e As DataGridViewCellEventArgs)
         If Busy OrElse Pending Is Nothing OrElse Complete() OrElse Manager.List.IndexOf(Pending) <> e.RowIndex Then Return
         GetType(CurrencyManager).GetField("listposition", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Manager, -1)
@@ -102,7 +105,8 @@ Friend Class MonoGridNewRow
         If Grid.EndEdit() AndAlso Grid.AllowUserToAddRows Then Grid.CurrentCell = Grid.Rows(Grid.NewRowIndex).Cells(column)
     End Sub
 
-    ''' <summary>Whether a value was typed into the pending item and each one it requires (NOT NULL column, non-nullable entity property) is set.</summary>
+    ''' <summary>Whether a value was typed into the pending item and each one it requires (NOT NULL column, non-nullable entity
+    ''' property) is set.</summary>
     Private Function Complete() As Boolean
         If Not Typed Then Return False
         Dim row = TryCast(Pending, DataRowView)
