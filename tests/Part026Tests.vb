@@ -20,7 +20,7 @@ Public Class Part026Tests
     ''' that the view source gets, the details grid the items of the path its own view source follows from them.</summary>
     <Fact>
     Public Sub Window_BindingPaths_NamePropertiesOfTheShownClasses()
-        Dim xaml = XDocument.Load("MainWindow.xaml")
+        Dim xaml = XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "MainWindow.xaml"))
         Dim wpf As XNamespace = "http://schemas.microsoft.com/winfx/2006/xaml/presentation"
         Dim x As XNamespace = "http://schemas.microsoft.com/winfx/2006/xaml"
         Dim path = Function(e As XElement) Regex.Match(String.Concat(e.DescendantsAndSelf().Attributes()), "\{Binding Path=(\w+)").Groups(1).Value
