@@ -23,6 +23,7 @@ Friend Class MonoGridNewRow
         AddHandler grid.RowEnter, AddressOf RowEnter
         AddHandler grid.CurrentCellChanged, AddressOf CurrentCellChanged
         AddHandler grid.RowLeave, AddressOf RowLeave
+        AddHandler grid.DataError, AddressOf DataError
         AddHandler grid.CellEndEdit, Sub()
                                          Typed = True
                                          If Pending IsNot Nothing Then grid.AllowUserToAddRows = Complete()
@@ -93,8 +94,22 @@ Friend Class MonoGridNewRow
     ''' would throw or save it empty), unless its position is -1; the item is cancelled in RowEnter instead.</summary>
     Private Sub RowLeave(sender As Object, e As DataGridViewCellEventArgs)
         If Busy OrElse Pending Is Nothing OrElse Complete() OrElse Manager.List.IndexOf(Pending) <> e.RowIndex Then Return
-        GetType(CurrencyManager).GetField("listposition", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Manager, -1)
+        ListPosition = -1
     End Sub
+
+    ''' <summary>A value refused in the pending row: Mono's EndEdit then ends the current edit, which would commit the pending item
+    ''' (throwing for a required value, else showing it twice), unless the position is -1 until that is done.</summary>
+    Private Sub DataError(sender As Object, e As DataGridViewDataErrorEventArgs)
+        If Pending Is Nothing OrElse Manager.List.IndexOf(Pending) <> e.RowIndex Then Return
+        ListPosition = -1
+        Grid.BeginInvoke(New MethodInvoker(Sub() If Pending IsNot Nothing AndAlso Manager.Position = -1 Then ListPosition = Manager.List.IndexOf(Pending)))
+    End Sub
+
+    Private WriteOnly Property ListPosition As Integer
+        Set(value As Integer)
+            GetType(CurrencyManager).GetField("listposition", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Manager, value)
+        End Set
+    End Property
 
     ''' <summary>Enter, Down, or Tab from the last column, in the pending row: the cell committed first (which detaches the editing
     ''' control and so ends the key), then on into "*" if that shows now, the row being complete.</summary>

@@ -76,6 +76,32 @@ Public Class Part014Tests
     End Sub
 
     <Fact>
+    Public Sub WrongValueInNewRow_IsRefusedAndTheRightOneSavedOnce()
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Dim g = Ui.Find(Of DataGridView)(f, "DataGridView1")
+            Ui.TypeNewRow(g, "Bemerkung=erste")
+            g.CurrentCell = g.Rows(g.CurrentCell.RowIndex).Cells.Cast(Of DataGridViewCell).Single(Function(c) c.OwningColumn.DataPropertyName = "KuNr")
+            g.BeginEdit(True)
+            g.EditingControl.Text = "abc"
+            Assert.False(g.EndEdit())
+            Application.DoEvents()
+            Assert.True(g.IsCurrentCellInEditMode)
+            Assert.Equal(0, DirectCast(g.DataSource, DataTable).Rows.Count)
+            g.EditingControl.Text = "4711"
+            Assert.True(g.EndEdit())
+            Application.DoEvents()
+            g.CurrentCell = g.Rows(g.NewRowIndex).Cells(0)
+            Application.DoEvents()
+            Ui.Click(f, "Button2")
+        End Using
+        Using r As New BinaryReader(File.OpenRead("Belege.dat"))
+            Assert.Equal(1, r.ReadInt32())
+            Dim nr = r.ReadInt32(), datum = r.ReadString()
+            Assert.Equal("4711 0 erste", String.Join(" ", r.ReadInt32(), r.ReadDecimal(), r.ReadString()))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Load_AppendsToTheRowsShown()
         WriteBelege(10D)
         Using f = Ui.Show(New DataTableBinaryFile.Form1())

@@ -36,7 +36,10 @@ Public Class Part029Tests
     <Fact>
     Public Sub EmptySql_ShowsTheCommandsError()
         Using f = Run("")
-            Assert.Equal({"ExecuteNonQuery: Die CommandText-Eigenschaft wurde nicht initialisiert."}, Ui.Messages)
+            Ui.Find(Of TextBox)(f, "TextBox1").Text = "  " & vbCrLf
+            JetFiles.ClickItem(f, "toolStrip1", "ToolStripButton1")
+            Assert.Equal({"ExecuteNonQuery: Die CommandText-Eigenschaft wurde nicht initialisiert.",
+                          "Ungültige SQL-Anweisung; 'DELETE', 'INSERT', 'PROCEDURE', 'SELECT' oder 'UPDATE' erwartet."}, Ui.Messages)
         End Using
     End Sub
 

@@ -70,13 +70,15 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>The SQLite command: the k-th marker becomes @Pk and gets the k-th parameter's value. An empty
-        ''' CommandText is refused, as OLE DB does, naming the calling method.</summary>
+        ''' CommandText is refused, as OLE DB does, naming the calling method; one of blanks as Jet does.</summary>
         Private Function ToSQLite(<Runtime.CompilerServices.CallerMemberName> Optional ByVal method As String = "") As SQLiteCommand
             If conn Is Nothing OrElse conn.State <> ConnectionState.Open Then
                 Throw New InvalidOperationException("Die Verbindung ist nicht geöffnet.")
             End If
             If String.IsNullOrEmpty(CommandText) Then
                 Throw New InvalidOperationException(method & ": Die CommandText-Eigenschaft wurde nicht initialisiert.")
+            ElseIf CommandText.Trim().Length = 0 Then
+                Throw New InvalidOperationException("Ungültige SQL-Anweisung; 'DELETE', 'INSERT', 'PROCEDURE', 'SELECT' oder 'UPDATE' erwartet.")
             End If
             Dim sql As String = CommandText
             If params.Count > 0 Then
