@@ -3,6 +3,8 @@ Public Class Part003Tests
     <Fact>
     Public Sub Connect_FillsGridWithOrdersShippedInRange_ThenFormatsSubtotalAsCurrency()
         Using f = Ui.Show(New StoredProcedure.Form1())
+            ' Before the grid is loaded there is no Subtotal to format.
+            Ui.Click(f, "Button2")
             Ui.Click(f, "Button1")
             Dim grid = Ui.Find(Of DataGridView)(f, "DataGridView1")
             Dim orders = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("OrderID").Value))
@@ -13,6 +15,9 @@ Public Class Part003Tests
             Dim subtotal = grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.DataPropertyName = "Subtotal")
             Assert.Equal("160,86 €", grid.Rows(0).Cells(subtotal.Index).FormattedValue)
             Assert.Equal(2, subtotal.DisplayIndex)
+            ' Formatting again keeps one Subtotal column.
+            Ui.Click(f, "Button2")
+            Assert.Equal("160,86 €", grid.Rows(0).Cells(grid.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.DataPropertyName = "Subtotal").Index).FormattedValue)
 
             ' Connecting again shows the orders as at first.
             Ui.Click(f, "Button1")

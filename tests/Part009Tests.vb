@@ -125,4 +125,21 @@ Public Class Part009Tests
             Assert.Empty(t.Rows)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DatenSpeichern_AfterKomprimierenOrInMemory_Saves()
+        Using f = WithKunden("Anna")
+            Ui.Click(f, "button4")
+            Shown(f).Rows(0)("Vorname") = "Anne"
+            Ui.Click(f, "button6")
+            Ui.Click(f, "button5")
+            Assert.Equal("Anne", Sql("SELECT Vorname FROM kunden"))
+            Ui.Click(f, "Button8")
+            Shown(f).Rows.Add(Nothing, "Carl", "Neu")
+            Ui.Click(f, "button5")
+            Shown(f).Rows.Add(Nothing, "Dora", "Dorn")
+            Ui.Click(f, "button5")
+            Assert.Null(Shown(f).GetChanges())
+        End Using
+    End Sub
 End Class

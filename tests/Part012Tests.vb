@@ -23,4 +23,37 @@ Public Class Part012Tests
             Next
         End Using
     End Sub
+
+    ''' <summary>A photo file that is missing, a record without photo and an empty table leave the picture box empty.</summary>
+    <Fact>
+    Public Sub MissingOrNoPhoto_ShowsNoPicture()
+        JetFiles.Fresh()
+        Environment.CurrentDirectory = IO.Directory.CreateDirectory("Part012NoPhoto").FullName
+        IO.File.Delete("Nordwind.mdb")
+        Using bmp As New Bitmap(120, 150)
+            bmp.Save("Berger.png")
+        End Using
+        Ui.Show(New PictureAccess.Form1()).Dispose()
+        Dim sql = Sub(text As String)
+                      Using con As New Data.SQLite.SQLiteConnection("Data Source=Nordwind.mdb"), cmd = con.CreateCommand()
+                          con.Open()
+                          cmd.CommandText = text
+                          cmd.ExecuteNonQuery()
+                      End Using
+                  End Sub
+        sql("UPDATE Personal SET Foto = NULL WHERE Nachname = 'Lindner'")
+        Using f = Ui.Show(New PictureAccess.Form1())
+            Dim box = Ui.Find(Of PictureBox)(f, "PictureBox1")
+            Assert.NotNull(box.Image)
+            Assert.Throws(Of IO.FileNotFoundException)(Sub() JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorMoveNextItem"))
+            Assert.Null(box.Image)
+            JetFiles.ClickItem(f, "BindingNavigator1", "BindingNavigatorMoveNextItem")
+            Assert.Equal("Lindner", Ui.Find(Of TextBox)(f, "TextBox2").Text)
+            Assert.Null(box.Image)
+        End Using
+        sql("DELETE FROM Personal")
+        Using f = Ui.Show(New PictureAccess.Form1())
+            Assert.Null(Ui.Find(Of PictureBox)(f, "PictureBox1").Image)
+        End Using
+    End Sub
 End Class

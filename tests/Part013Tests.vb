@@ -20,7 +20,7 @@ Public Class Part013Tests
         Using f = Start()
             Ui.Click(f, "Button2")
             Assert.NotEmpty(Lines(f))
-            Assert.All(Lines(f), Sub(s) Assert.Equal(Environment.MachineName, s))
+            Assert.All(Lines(f), Sub(s) Assert.StartsWith(Environment.MachineName & "\", s))
         End Using
     End Sub
 

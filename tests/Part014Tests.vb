@@ -132,4 +132,22 @@ Public Class Part014Tests
         End Using
         Assert.Equal(0, New FileInfo("Belege.dat").Length)
     End Sub
+
+    <Fact>
+    Public Sub Save_WithRemarkAndTotalCleared_WritesThemEmpty()
+        WriteBelege(1234.5D, 99D)
+        Using f = Ui.Show(New DataTableBinaryFile.Form1())
+            Ui.Click(f, "Button1")
+            ' A cell cleared in .NET's grid holds DBNull (Mono's grid keeps "" or refuses the empty number).
+            Dim row = DirectCast(Ui.Find(Of DataGridView)(f, "DataGridView1").DataSource, DataTable).Rows(0)
+            row("Bemerkung") = DBNull.Value
+            row("GesamtNetto") = DBNull.Value
+            Ui.Click(f, "Button2")
+        End Using
+        Using r As New BinaryReader(File.OpenRead("Belege.dat"))
+            Assert.Equal(2, r.ReadInt32())
+            Dim nr = r.ReadInt32(), datum = r.ReadString()
+            Assert.Equal("4711 0 ", String.Join(" ", r.ReadInt32(), r.ReadDecimal(), r.ReadString()))
+        End Using
+    End Sub
 End Class

@@ -25,6 +25,11 @@ Public Class Part015Tests
             Ui.Find(Of TextBox)(f, "TextBox1").Text = "Delta"
             Ui.Click(f, "Button2")
             Assert.Equal({"Keinen Datensatz gefunden!"}, Ui.Messages)
+            ' Find after FindRows selects the row found among all rows.
+            Ui.Find(Of TextBox)(f, "TextBox1").Text = "Eagle Imports Ltd."
+            Ui.Click(f, "Button1")
+            Ui.Click(f, "Button2")
+            Assert.Equal("EAGLE", grid.CurrentRow.Cells("KundenCode").Value)
         End Using
     End Sub
 

@@ -38,4 +38,22 @@ Public Class Part021Tests
             Assert.Null(Ui.Find(Of DataGrid)(f, "DataGrid1").DataSource)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Button1_UnderAnotherCulture_BuildsTheSameData()
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Using f = Ui.Show(New DataSetXml.Form1())
+                Ui.Click(f, "Button1")
+                Ui.Click(f, "Button2")
+                Dim ds = DirectCast(Ui.Find(Of DataGrid)(f, "DataGrid1").DataSource, DataSet)
+                Assert.Equal({256.5D, 12.95D}, ds.Tables("Bestellungen").Rows.Cast(Of DataRow).Select(Function(r) r("Betrag")))
+                Assert.Equal({New Date(2006, 2, 20), New Date(2006, 3, 8)}, ds.Tables("Bestellungen").Rows.Cast(Of DataRow).Select(Function(r) r("Datum")))
+                Assert.Equal(New Date(1975, 4, 3), ds.Tables("Personen").Rows(0)("Geburtstag"))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
 End Class

@@ -116,4 +116,14 @@ Public Class Part023Tests
             Assert.True(f.IsDisposed)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub UnreadableFile_IsNotOverwrittenOnClose()
+        IO.File.WriteAllText("Bestellungen.dat", "keine Kunden")
+        Using f = Ui.Show(New Firma.Form1())
+            Assert.Single(Ui.Messages)
+            f.Close()
+        End Using
+        Assert.Equal("keine Kunden", IO.File.ReadAllText("Bestellungen.dat"))
+    End Sub
 End Class

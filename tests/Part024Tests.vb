@@ -16,4 +16,18 @@ Public Class Part024Tests
             Assert.Equal({"10250 Apfelsaft 6", "10250 Bergkäse 1", "10250 Kaffee 10"}, Invoice(f).OrderBy(Function(s) s))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Open_WithoutOrders_ShowsNoInvoice()
+        JetFiles.Fresh("Daten.mdb")
+        Ui.Show(New Crystal_Report.Rechnungsdruck()).Dispose()
+        Using con As New Data.SQLite.SQLiteConnection("Data Source=Daten.mdb"), cmd = con.CreateCommand()
+            con.Open()
+            cmd.CommandText = "DELETE FROM Bestelldetails; DELETE FROM Bestellungen"
+            cmd.ExecuteNonQuery()
+        End Using
+        Using f = Ui.Show(New Crystal_Report.Rechnungsdruck())
+            Assert.Empty(Invoice(f))
+        End Using
+    End Sub
 End Class

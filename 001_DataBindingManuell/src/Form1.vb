@@ -19,8 +19,11 @@ Public Class Form1
         dt = New DataTable("Personal")
 
         con.Open()
-        da.Fill(dt)
-        con.Close()
+        Try
+            da.Fill(dt)
+        Finally
+            con.Close()
+        End Try
 
         bs.DataSource = dt
 

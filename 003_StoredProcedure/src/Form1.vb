@@ -34,8 +34,11 @@ Public Class Form1
         Dim DataOrdersDataset As New DataSet
 
         DataOrdersConnect.Open()
-        DataOrdersAdapter.Fill(DataOrdersDataset, "SalesByDate")
-        DataOrdersConnect.Close()
+        Try
+            DataOrdersAdapter.Fill(DataOrdersDataset, "SalesByDate")
+        Finally
+            DataOrdersConnect.Close()
+        End Try
 
         ' Mono keeps a column added by Button2 while the rows get one cell fewer, and its painting fails.
         Me.DataGridView1.Columns.Clear()
@@ -46,12 +49,13 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Needs Button1 to have bound the grid first, and a column named Subtotal must exist; the
-    ''' replacement gets no Name, so a second click throws.
+    ''' Does nothing until Button1 has bound the grid with its Subtotal column; the replacement
+    ''' takes the same Name, so a second click replaces it again.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, _
       ByVal e As System.EventArgs) Handles Button2.Click
 
+        If Not DataGridView1.Columns.Contains("Subtotal") Then Return
         ' Remove the textbox column.
         DataGridView1.Columns.Remove("Subtotal")
 
@@ -61,6 +65,7 @@ Public Class Form1
           New DataGridViewTextBoxColumn()
         ' Binds to the same Subtotal field of the bound table.
         Column1.DataPropertyName = "Subtotal"
+        Column1.Name = "Subtotal"
         Column1.HeaderText = "Subtotal"
         Column1.Width = 80
 

@@ -22,29 +22,31 @@ Public Class Form1
             .Connect(ComboBox1.Text, "sa", "")
         End With
 
-        'Liste der Datenbanken
-        Me.ListBox1.Items.Add("Datenbanken auf dem Server")
-        ' ListBox1 is not cleared here, so each click appends below what is already shown.
-        Me.ListBox1.Items.Add("--------------------------------------------")
+        Try
+            'Liste der Datenbanken
+            Me.ListBox1.Items.Add("Datenbanken auf dem Server")
+            ' ListBox1 is not cleared here, so each click appends below what is already shown.
+            Me.ListBox1.Items.Add("--------------------------------------------")
 
-        Dim j As Integer
-        Dim k As Integer
-        ' SQL-DMO collections are indexed from 1 to Count, not from 0.
-        For j = 1 To SQLServer1.Databases.Count
-            Me.ListBox1.Items.Add(SQLServer1.Databases.Item(j).Name)
-            Me.ListBox1.Items.Add("---------")
-            For k = 1 To SQLServer1.Databases.Item(j).Tables.Count
-                ' Only user tables are listed; system tables are skipped, unlike Button5 which
-                ' lists every table.
-                If SQLServer1.Databases.Item(j).Tables.Item(k).SystemObject = False Then
-                    Me.ListBox1.Items.Add("     " & SQLServer1.Databases.Item(j).Tables.Item(k).Name)
-                End If
-            Next k
-            ' The empty entry separates one database's tables from the next.
-            Me.ListBox1.Items.Add("")
-        Next
-
-        SQLServer1.DisConnect()
+            Dim j As Integer
+            Dim k As Integer
+            ' SQL-DMO collections are indexed from 1 to Count, not from 0.
+            For j = 1 To SQLServer1.Databases.Count
+                Me.ListBox1.Items.Add(SQLServer1.Databases.Item(j).Name)
+                Me.ListBox1.Items.Add("---------")
+                For k = 1 To SQLServer1.Databases.Item(j).Tables.Count
+                    ' Only user tables are listed; system tables are skipped, unlike Button5 which
+                    ' lists every table.
+                    If SQLServer1.Databases.Item(j).Tables.Item(k).SystemObject = False Then
+                        Me.ListBox1.Items.Add("     " & SQLServer1.Databases.Item(j).Tables.Item(k).Name)
+                    End If
+                Next k
+                ' The empty entry separates one database's tables from the next.
+                Me.ListBox1.Items.Add("")
+            Next
+        Finally
+            SQLServer1.DisConnect()
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -60,12 +62,14 @@ Public Class Form1
             .Connect(ComboBox1.Text, "sa", "")
         End With
 
-        'Datenbankname
-        MeineDatenbank.Name = "Buchhaltung"
-        'Neue Datenbank erzeugen
-        MeinServer.Databases.Add(MeineDatenbank)
-
-        MeinServer.DisConnect()
+        Try
+            'Datenbankname
+            MeineDatenbank.Name = "Buchhaltung"
+            'Neue Datenbank erzeugen
+            MeinServer.Databases.Add(MeineDatenbank)
+        Finally
+            MeinServer.DisConnect()
+        End Try
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -87,14 +91,17 @@ Public Class Form1
             .Connect(Me.ComboBox1.Text, "sa", "")
         End With
 
-        Database1 = SQLServer1.Databases.Item("FirmaSQL")
+        Try
+            Database1 = SQLServer1.Databases.Item("FirmaSQL")
 
-        Me.ListBox1.Items.Clear()
-        Dim i As Integer
-        For i = 1 To Database1.Users.Count
-            Me.ListBox1.Items.Add(Database1.Users.Item(i).Name)
-        Next i
-        SQLServer1.DisConnect()
+            Me.ListBox1.Items.Clear()
+            Dim i As Integer
+            For i = 1 To Database1.Users.Count
+                Me.ListBox1.Items.Add(Database1.Users.Item(i).Name)
+            Next i
+        Finally
+            SQLServer1.DisConnect()
+        End Try
 
     End Sub
 
@@ -129,17 +136,20 @@ Public Class Form1
             .Connect(Me.ComboBox1.Text, "sa", "")
         End With
 
-        Me.ListBox1.Items.Clear()
-        Dim i As Integer, t As Integer
-        For i = 1 To SQLServer1.Databases.Count
-            Database1 = SQLServer1.Databases.Item(i)
-            Me.ListBox1.Items.Add(Database1.Name)
-            For t = 1 To Database1.Tables.Count
-                Table1 = Database1.Tables.Item(t)
-                Me.ListBox1.Items.Add("    > " & Table1.Name)
-            Next
-        Next i
-        SQLServer1.DisConnect()
+        Try
+            Me.ListBox1.Items.Clear()
+            Dim i As Integer, t As Integer
+            For i = 1 To SQLServer1.Databases.Count
+                Database1 = SQLServer1.Databases.Item(i)
+                Me.ListBox1.Items.Add(Database1.Name)
+                For t = 1 To Database1.Tables.Count
+                    Table1 = Database1.Tables.Item(t)
+                    Me.ListBox1.Items.Add("    > " & Table1.Name)
+                Next
+            Next i
+        Finally
+            SQLServer1.DisConnect()
+        End Try
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
@@ -170,17 +180,21 @@ Public Class Form1
             .Connect(Me.ComboBox1.Text, "sa", "")
         End With
 
-        'Column
-        Column1.Name = "Nachnamen"
-        Column1.Datatype = "varchar"
-        ' For varchar, Length is the maximum number of characters, here 25.
-        Column1.Length = 25
-        'Tabelle
-        Table1.Name = "TestTable"
-        'Column-Objekte in die Tabelle einbinden
-        Table1.Columns.Add(Column1)
-        'Tabelle in die DB einbinden
-        SQLServer1.Databases.Item("firmasql").Tables.Add(Table1)
+        Try
+            'Column
+            Column1.Name = "Nachnamen"
+            Column1.Datatype = "varchar"
+            ' For varchar, Length is the maximum number of characters, here 25.
+            Column1.Length = 25
+            'Tabelle
+            Table1.Name = "TestTable"
+            'Column-Objekte in die Tabelle einbinden
+            Table1.Columns.Add(Column1)
+            'Tabelle in die DB einbinden
+            SQLServer1.Databases.Item("firmasql").Tables.Add(Table1)
+        Finally
+            SQLServer1.DisConnect()
+        End Try
 
 
     End Sub

@@ -87,18 +87,20 @@ Public Class Form1
     End Sub
 
     Private Sub button5_Click(sender As Object, e As EventArgs) Handles button5.Click
-        ' Builds its commands from the SELECT of the adapter last filled, so it saves whichever
-        ' table was loaded last.
+        ' Builds its commands from the SELECT of the adapter last filled; it saves the table
+        ' Kunden, from the file or from memory.
         Dim cb As New SQLiteCommandBuilder(da)
 
-        conn.Open()
+        ' The in-memory database lives only while its connection stays open: that one is left open.
+        Dim opened As Boolean = conn.State <> ConnectionState.Open
+        If opened Then conn.Open()
 
         ' Only rows whose state changed are written, and the table name must match the one used in
         ' Fill.
         da.Update(ds, "Kunden")
 
 
-        conn.Close()
+        If opened Then conn.Close()
     End Sub
 
 
@@ -110,6 +112,8 @@ Public Class Form1
         cmd = conn.CreateCommand()
         cmd.CommandText = "VACUUM;"
         cmd.ExecuteNonQuery()
+        cmd.Dispose()
+        conn.Close()
     End Sub
 
     Private Sub button7_Click(sender As Object, e As EventArgs) Handles button7.Click

@@ -505,7 +505,7 @@ Public Class View1
             Return Me._CategoryName
         End Get
         Set
-            If _CategoryName <> value Then
+            If Not String.Equals(_CategoryName, value) Then
                 Me.ReportPropertyChanging("CategoryName")
                 Me._CategoryName = StructuralObject.SetValidValue(value, false)
                 Me.ReportPropertyChanged("CategoryName")

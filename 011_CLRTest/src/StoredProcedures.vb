@@ -54,7 +54,12 @@ Public Class StoredProcedures
         cn.Open()
 
         Dim cms As SqlCommand = New SqlCommand("SELECT * FROM Artikel", cn)
-        SqlContext.Pipe.Send(cms.ExecuteReader())
+        Try
+            SqlContext.Pipe.Send(cms.ExecuteReader())
+        Finally
+            ' Closing the connection closes its reader too.
+            cn.Close()
+        End Try
     End Sub
 
     'vv   Variante 2   vv

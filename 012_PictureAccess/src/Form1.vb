@@ -26,8 +26,11 @@ Public Class Form1
 
         ' 3. Anwendungsdaten laden
         con.Open()
-        da.Fill(tbl)
-        con.Close()
+        Try
+            da.Fill(tbl)
+        Finally
+            con.Close()
+        End Try
 
         'Zuweisung der Datenquelle zur Formular-Bindingsource
         BindingSource1.DataSource = tbl
@@ -58,18 +61,21 @@ Public Class Form1
         ' undisposed images.
         If PictureBox1.Image IsNot Nothing Then
             PictureBox1.Image.Dispose()
+            PictureBox1.Image = Nothing
         End If
 
-        ' Current is a DataRowView because the binding source wraps a DataTable.
+        ' Current is a DataRowView because the binding source wraps a DataTable; Nothing while
+        ' it is empty.
         Dim drv As DataRowView = CType(BindingSource1.Current, DataRowView)
+        If drv Is Nothing Then Return
 
         Dim sFotoname As String = drv("Foto").ToString
+        If sFotoname = "" Then Return
 
-        ' Instanzierung und Befüllung des Picturebox.Image
-        Dim ms As New FileStream(sFotoname, FileMode.Open)
-        Dim bmp As New Bitmap(ms)
-        PictureBox1.Image = CType(bmp, Image)
-        ms.Close()
+        ' Instanzierung und Befüllung des Picturebox.Image; the copy needs no open stream.
+        Using ms As New FileStream(sFotoname, FileMode.Open, FileAccess.Read), bmp As New Bitmap(ms)
+            PictureBox1.Image = New Bitmap(bmp)
+        End Using
 
     End Sub
 

@@ -453,7 +453,7 @@ namespace SMOs
 
 		/// <summary>
 		/// EnumAvailableSqlServers(false) searches the network as well as the local machine. Each
-		/// row of the result table holds the instance name in its "Server" column.
+		/// row of the result table holds the full instance name (server\instance) in its "Name" column.
 		/// </summary>
 		private void Button2_Click(object sender, EventArgs e)
 		{
@@ -463,7 +463,7 @@ namespace SMOs
 			// Namen der Server aus der Tabelle lesen und in die Auflistung einfügen
 			foreach (DataRow drServer in dtServers.Rows)
 			{
-				ListBox1.Items.Add(drServer["Server"].ToString());
+				ListBox1.Items.Add(drServer["Name"].ToString());
 			}
 		}
 

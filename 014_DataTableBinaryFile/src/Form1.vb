@@ -46,18 +46,22 @@ Public Class Form1
         bwr = New BinaryWriter(fs)
         ' File layout is the row count, then per row Nr, date text, KuNr, total and remark.
         ' Reading must use this order.
-        bwr.Write(dt.Rows.Count)
-        Dim r As DataRow
-        For Each r In dt.Rows
-            bwr.Write(CInt(r("Nr")))
-            bwr.Write(CStr(r("EingangsDatum")))
-            bwr.Write(CInt(r("KuNr")))
-            bwr.Write(CDec(r("GesamtNetto")))
-            bwr.Write(CStr(r("Bemerkung")))
-        Next
-        bwr.Flush()
-        bwr.Close()
-        fs.Close()
+        ' An empty total or remark is written as 0 or "".
+        Try
+            bwr.Write(dt.Rows.Count)
+            Dim r As DataRow
+            For Each r In dt.Rows
+                bwr.Write(CInt(r("Nr")))
+                bwr.Write(CStr(r("EingangsDatum")))
+                bwr.Write(CInt(r("KuNr")))
+                bwr.Write(CDec(If(r.IsNull("GesamtNetto"), 0D, r("GesamtNetto"))))
+                bwr.Write(r("Bemerkung").ToString())
+            Next
+            bwr.Flush()
+        Finally
+            bwr.Close()
+            fs.Close()
+        End Try
     End Sub
 
 
@@ -72,24 +76,27 @@ Public Class Form1
         ' Mono's grid loses a row when the first Rows.Add puts it into its new row: no new row while loading.
         Dim addRows As Boolean = DataGridView1.AllowUserToAddRows
         DataGridView1.AllowUserToAddRows = False
-        If fs.Length > 0 Then
-            n = bre.ReadInt32()
-            For i As Integer = 1 To n
-                ' Rows are appended to those already shown, with Nr taken from the file.
-                Dim r As DataRow = dt.NewRow()
-                r("Nr") = bre.ReadInt32()
-                ' The date was saved as text in the current culture's format, so parsing it needs
-                ' the same culture.
-                r("EingangsDatum") = System.Convert.ToDateTime(bre.ReadString())
-                r("KuNr") = bre.ReadInt32()
-                r("GesamtNetto") = bre.ReadDecimal()
-                r("Bemerkung") = bre.ReadString()
-                dt.Rows.Add(r)
-            Next i
-        End If
-        DataGridView1.AllowUserToAddRows = addRows
-        bre.Close()
-        fs.Close()
+        Try
+            If fs.Length > 0 Then
+                n = bre.ReadInt32()
+                For i As Integer = 1 To n
+                    ' Rows are appended to those already shown, with Nr taken from the file.
+                    Dim r As DataRow = dt.NewRow()
+                    r("Nr") = bre.ReadInt32()
+                    ' The date was saved as text in the current culture's format, so parsing it needs
+                    ' the same culture.
+                    r("EingangsDatum") = System.Convert.ToDateTime(bre.ReadString())
+                    r("KuNr") = bre.ReadInt32()
+                    r("GesamtNetto") = bre.ReadDecimal()
+                    r("Bemerkung") = bre.ReadString()
+                    dt.Rows.Add(r)
+                Next i
+            End If
+        Finally
+            DataGridView1.AllowUserToAddRows = addRows
+            bre.Close()
+            fs.Close()
+        End Try
 
     End Sub
 

@@ -15,8 +15,11 @@ Public Class Form1
         dt = New DataTable("Kundenliste")
 
         cn.Open()
-        da.Fill(dt)
-        cn.Close()
+        Try
+            da.Fill(dt)
+        Finally
+            cn.Close()
+        End Try
         dv = dt.DefaultView
 
         Dim dc As DataColumn
@@ -71,7 +74,8 @@ Public Class Form1
             MessageBox.Show("Keinen Datensatz gefunden!")
         Else
             ' Find returns a position in the sorted view, which matches grid rows only while the
-            ' grid is bound to dv.
+            ' grid is bound to dv: after FindRows it shows dv again.
+            DataGridView1.DataSource = dv
             DataGridView1.CurrentCell = _
               DataGridView1.Rows(index).Cells(0)
         End If

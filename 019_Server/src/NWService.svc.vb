@@ -12,7 +12,7 @@ Public Class NWService
 
     ' This method is called only once to initialize service-wide policies.
     Public Shared Sub InitializeService(ByVal config As DataServiceConfiguration)
-        config.SetEntitySetAccessRule("*", EntitySetRights.All)
+        config.SetEntitySetAccessRule("*", EntitySetRights.AllRead)
 
         config.SetServiceOperationAccessRule("ServiceOperation1", ServiceOperationRights.AllRead)
         config.SetServiceOperationAccessRule("ServiceOperation2", ServiceOperationRights.AllRead)

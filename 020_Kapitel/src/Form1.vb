@@ -125,8 +125,9 @@ Public Class Form1
 
         ' The entity read above is no longer tracked. It is matched by key in a new context, and
         ' ApplyPropertyChanges copies its values onto the reloaded copy, which marks the changed
-        ' properties as Modified. If no row matches, nothing is saved.
-        ctx = New VereinDBEntities()
+        ' properties as Modified. If no row matches, nothing is saved. The new context gets
+        ' button1's handlers.
+        button1_Click(sender, e)
         Dim key = ctx.CreateEntityKey("Vereine", Verein)
 
         Dim ver As Object

@@ -106,14 +106,14 @@ Public Class Form1
         Dim r1 As DataRow = dt.NewRow()
         r1("Vorname") = "Klaus"
         r1("Nachname") = "Müller"
-        ' Date strings are parsed with the current culture, so the order of day and month depends
-        ' on it.
-        r1("Geburtstag") = Convert.ToDateTime("3.4.1975")
+        ' Date and number strings are German, so they are parsed with the German culture.
+        Dim de As New Globalization.CultureInfo("de-DE")
+        r1("Geburtstag") = Convert.ToDateTime("3.4.1975", de)
 
         Dim r2 As DataRow = dt.NewRow()
         r2("Vorname") = "Tobalt"
         r2("Nachname") = "Tonne"
-        r2("Geburtstag") = Convert.ToDateTime("5.8.1984")
+        r2("Geburtstag") = Convert.ToDateTime("5.8.1984", de)
 
         dt.Rows.Add(r1)
         dt.Rows.Add(r2)
@@ -131,18 +131,16 @@ Public Class Form1
         dt2.Columns.Add("Bemerkung", GetType(String))
 
         Dim r3 As DataRow = dt2.NewRow()
-        r3("Datum") = Convert.ToDateTime("20.2.2006")
-        ' Parsed with the current culture; where ',' groups digits instead of marking decimals,
-        ' "256,50" becomes 25650.
-        r3("Betrag") = Convert.ToDecimal("256,50")
+        r3("Datum") = Convert.ToDateTime("20.2.2006", de)
+        r3("Betrag") = Convert.ToDecimal("256,50", de)
         r3("PersNr") = 0
         r3("Bemerkung") = "per Nachname"
         dt2.Rows.Add(r3)
 
 
         Dim r4 As DataRow = dt2.NewRow()
-        r4("Datum") = Convert.ToDateTime("8.3.2006")
-        r4("Betrag") = Convert.ToDecimal("12,95")
+        r4("Datum") = Convert.ToDateTime("8.3.2006", de)
+        r4("Betrag") = Convert.ToDecimal("12,95", de)
         r4("PersNr") = 0
         r4("Bemerkung") = "per Scheck"
         dt2.Rows.Add(r4)

@@ -1,13 +1,16 @@
 Public Class Form1
     Dim _firma As New CFirma
     Const PFAD As String = "Bestellungen.dat"
+    ' True when PFAD exists but could not be read: closing then leaves the file as it is.
+    Dim _unlesbar As Boolean
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         Try
             ' If loading fails, _firma keeps the empty CFirma from its declaration, so the form
-            ' still binds, and closing saves that object to PFAD.
+            ' still binds, and closing saves that object to PFAD unless the file is there unread.
             _firma = CPersistent.loadObject(PFAD)
         Catch ex As Exception
+            _unlesbar = IO.File.Exists(PFAD)
             MessageBox.Show(ex.Message)
         End Try
         BSKunden.DataSource = _firma.Kunden
@@ -46,7 +49,7 @@ Public Class Form1
     End Sub
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            CPersistent.saveObject(_firma, PFAD)
+            If Not _unlesbar Then CPersistent.saveObject(_firma, PFAD)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -19,17 +19,19 @@ Public Class Rechnungsdruck
         toolStripComboBox1.ComboBox.DisplayMember = "Bestellnr"
 
         ' Column 0 of the selected order row is the query parameter. If Bestellungen is empty,
-        ' SelectedItem is Nothing and this line throws.
-        taRech.Fill(myFirma.RechnungsAbfrage, CInt(CType(toolStripComboBox1.SelectedItem, DataRowView).Row(0)))
+        ' SelectedItem is Nothing and there is no invoice to show.
+        If toolStripComboBox1.SelectedItem IsNot Nothing Then taRech.Fill(myFirma.RechnungsAbfrage, CInt(CType(toolStripComboBox1.SelectedItem, DataRowView).Row(0)))
         rp.SetDataSource(myFirma)
         crystalReportViewer1.ReportSource = rp
 
 
     End Sub
     Private Sub toolStripComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolStripComboBox1.SelectedIndexChanged
-        ' Reloads the invoice rows for the newly chosen order. The report keeps its data source
-        ' from Load.
+        ' Reloads the invoice rows for the newly chosen order and hands them to the report, which
+        ' keeps a copy of the data it was given.
+        If toolStripComboBox1.SelectedItem Is Nothing Then Return
         taRech.Fill(myFirma.RechnungsAbfrage, CInt(CType(toolStripComboBox1.SelectedItem, DataRowView).Row(0)))
+        rp.SetDataSource(myFirma)
         crystalReportViewer1.RefreshReport()
     End Sub
 

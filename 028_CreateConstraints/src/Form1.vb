@@ -45,8 +45,8 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Relations can be added only once per name. A second click returns here and does not fill
-        ' the list again.
-        If ds.Relations.Contains("KundenBestellungen") Then
+        ' the list again; so does a click after Bestellungen could not be loaded.
+        If ds.Relations.Contains("KundenBestellungen") OrElse Not ds.Tables.Contains("Bestellungen") Then
             Return
         End If
 

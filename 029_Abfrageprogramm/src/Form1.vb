@@ -13,8 +13,8 @@ Public Class Form1
         t1 = t1.Trim()
 
         ' Only SELECT without INTO, TRANSFORM and SHAPE fill the grid; any other text, even a
-        ' SELECT with INTO anywhere in it, runs as a non-query.
-        If (t1.StartsWith("SELECT") And t1.IndexOf("INTO") < 0) OrElse t1.StartsWith("TRANSFORM") OrElse t1.StartsWith("SHAPE") Then
+        ' SELECT with the word INTO anywhere in it, runs as a non-query.
+        If (t1.StartsWith("SELECT") And Not System.Text.RegularExpressions.Regex.IsMatch(t1, "\bINTO\b")) OrElse t1.StartsWith("TRANSFORM") OrElse t1.StartsWith("SHAPE") Then
 
             Try
                 da = New OleDbDataAdapter(TextBox1.Text.Trim, conn)

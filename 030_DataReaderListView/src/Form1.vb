@@ -50,6 +50,8 @@ Public Class Form1
 
     Finally
       If dbRead IsNot Nothing Then dbRead.Close()
+      ' Without a reader (the query failed) the connection is closed here.
+      Conn.Close()
     End Try
   End Sub
 
