@@ -209,7 +209,7 @@ Public Class Orders
      EdmRelationshipNavigationPropertyAttribute("northwindEFModel", "FK_Orders_0", "Customers")>  _
     Public Property Customers() As Customers
         Get
-            Return CType(CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Customers)("northwindEFModel.FK_Orders_0", "Customers").Value,Customers)
+            Return CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Customers)("northwindEFModel.FK_Orders_0", "Customers").Value
         End Get
         Set
             CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Customers)("northwindEFModel.FK_Orders_0", "Customers").Value = value
@@ -233,7 +233,7 @@ Public Class Orders
      EdmRelationshipNavigationPropertyAttribute("northwindEFModel", "FK_InternationalOrders_0", "InternationalOrders")>  _
     Public Property InternationalOrders() As InternationalOrders
         Get
-            Return CType(CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of InternationalOrders)("northwindEFModel.FK_InternationalOrders_0", "InternationalOrders").Value,InternationalOrders)
+            Return CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of InternationalOrders)("northwindEFModel.FK_InternationalOrders_0", "InternationalOrders").Value
         End Get
         Set
             CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of InternationalOrders)("northwindEFModel.FK_InternationalOrders_0", "InternationalOrders").Value = value
@@ -705,7 +705,7 @@ Public Class Products
      EdmRelationshipNavigationPropertyAttribute("northwindEFModel", "FK_Products_1", "Categories")>  _
     Public Property Categories() As Categories
         Get
-            Return CType(CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Categories)("northwindEFModel.FK_Products_1", "Categories").Value,Categories)
+            Return CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Categories)("northwindEFModel.FK_Products_1", "Categories").Value
         End Get
         Set
             CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Categories)("northwindEFModel.FK_Products_1", "Categories").Value = value
@@ -743,7 +743,7 @@ Public Class Products
      EdmRelationshipNavigationPropertyAttribute("northwindEFModel", "FK_Products_0", "Suppliers")>  _
     Public Property Suppliers() As Suppliers
         Get
-            Return CType(CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Suppliers)("northwindEFModel.FK_Products_0", "Suppliers").Value,Suppliers)
+            Return CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Suppliers)("northwindEFModel.FK_Products_0", "Suppliers").Value
         End Get
         Set
             CType(Me,IEntityWithRelationships).RelationshipManager.GetRelatedReference(Of Suppliers)("northwindEFModel.FK_Products_0", "Suppliers").Value = value
