@@ -12,29 +12,27 @@ Public Class Form1
     Private Sub Form1_SyncProgress(ByVal sender As Object, ByVal e As Microsoft.Synchronization.Data.SyncProgressEventArgs)
         Dim str As String = ""
         Select Case e.SyncStage
-            ' Stages are matched as raw numbers; each value must stay paired with the direction
-            ' and the insert, update or delete count that its message reports.
-            Case CType(8, Microsoft.Synchronization.SyncStage)
+            Case Microsoft.Synchronization.SyncStage.UploadingInserts
                 If e.TableProgress.Inserts > 0 Then
                     str = "INSERT: Client -> Server " + e.TableMetadata.TableName + "[" + e.TableProgress.Inserts.ToString() + "]"
                 End If
-            Case CType(9, Microsoft.Synchronization.SyncStage)
+            Case Microsoft.Synchronization.SyncStage.UploadingUpdates
                 If e.TableProgress.Updates > 0 Then
                     str = "UPDATE: Client -> Server " + e.TableMetadata.TableName + "[" + e.TableProgress.Updates.ToString() + "]"
                 End If
-            Case CType(10, Microsoft.Synchronization.SyncStage)
+            Case Microsoft.Synchronization.SyncStage.UploadingDeletes
                 If e.TableProgress.Deletes > 0 Then
                     str = "DELETE: Client -> Server " + e.TableMetadata.TableName + "[" + e.TableProgress.Deletes.ToString() + "]"
                 End If
-            Case CType(11, Microsoft.Synchronization.SyncStage)
+            Case Microsoft.Synchronization.SyncStage.DownloadingInserts
                 If e.TableProgress.Inserts > 0 Then
                     str = "INSERT: Client <- Server " + e.TableMetadata.TableName + "[" + e.TableProgress.Inserts.ToString() + "]"
                 End If
-            Case CType(12, Microsoft.Synchronization.SyncStage)
+            Case Microsoft.Synchronization.SyncStage.DownloadingUpdates
                 If e.TableProgress.Updates > 0 Then
                     str = "UPDATE: Client <- Server " + e.TableMetadata.TableName + "[" + e.TableProgress.Updates.ToString() + "]"
                 End If
-            Case CType(13, Microsoft.Synchronization.SyncStage)
+            Case Microsoft.Synchronization.SyncStage.DownloadingDeletes
                 If e.TableProgress.Deletes > 0 Then
                     str = "DELETE: Client <- Server " + e.TableMetadata.TableName + "[" + e.TableProgress.Deletes.ToString() + "]"
                 End If
