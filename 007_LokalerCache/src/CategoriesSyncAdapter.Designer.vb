@@ -9,7 +9,7 @@ Public Class CategoriesSyncAdapter
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Sub InitializeCommands()
-        Me.InsertCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.InsertCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.InsertCommand.CommandText = " SET IDENTITY_INSERT dbo.Categories ON ;WITH CHANGE_TRACKING_CONTEXT (@sync_clie" &  _
             "nt_id_binary) INSERT INTO dbo.Categories ([CategoryID], [CategoryName], [Descrip" &  _
             "tion], [Picture], [LastEditDate], [CreationDate]) VALUES (@CategoryID, @Category" &  _
@@ -31,7 +31,7 @@ Public Class CategoriesSyncAdapter
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.InsertCommand.Parameters.Add(param)
         Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
-        Me.DeleteCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.DeleteCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.DeleteCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) DELETE dbo.Categories FRO" &  _
             "M dbo.Categories JOIN CHANGETABLE(VERSION dbo.Categories, ([CategoryID]), (@Cate" &  _
             "goryID)) CT  ON CT.[CategoryID] = dbo.Categories.[CategoryID] WHERE (@sync_force" &  _
@@ -50,7 +50,7 @@ Public Class CategoriesSyncAdapter
         param = New Global.System.Data.SqlClient.SqlParameter("@sync_row_count", Global.System.Data.SqlDbType.Int)
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.DeleteCommand.Parameters.Add(param)
-        Me.UpdateCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.UpdateCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.UpdateCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) UPDATE dbo.Categories SET" &  _
             " [CategoryName] = @CategoryName, [Description] = @Description, [Picture] = @Pict" &  _
             "ure, [LastEditDate] = @LastEditDate, [CreationDate] = @CreationDate FROM dbo.Cat" &  _
@@ -76,21 +76,21 @@ Public Class CategoriesSyncAdapter
         param = New Global.System.Data.SqlClient.SqlParameter("@sync_row_count", Global.System.Data.SqlDbType.Int)
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.UpdateCommand.Parameters.Add(param)
-        Me.SelectConflictDeletedRowsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectConflictDeletedRowsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectConflictDeletedRowsCommand.CommandText = "SELECT CT.[CategoryID], CT.SYS_CHANGE_CONTEXT, CT.SYS_CHANGE_VERSION FROM CHANGE" &  _
             "TABLE(CHANGES dbo.Categories, @sync_last_received_anchor) CT WHERE (CT.[Category" &  _
             "ID] = @CategoryID AND CT.SYS_CHANGE_OPERATION = 'D')"
         Me.SelectConflictDeletedRowsCommand.CommandType = Global.System.Data.CommandType.Text
         Me.SelectConflictDeletedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectConflictDeletedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CategoryID", Global.System.Data.SqlDbType.Int))
-        Me.SelectConflictUpdatedRowsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectConflictUpdatedRowsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectConflictUpdatedRowsCommand.CommandText = "SELECT dbo.Categories.[CategoryID], [CategoryName], [Description], [Picture], [L" &  _
             "astEditDate], [CreationDate], CT.SYS_CHANGE_CONTEXT, CT.SYS_CHANGE_VERSION FROM " &  _
             "dbo.Categories JOIN CHANGETABLE(VERSION dbo.Categories, ([CategoryID]), (@Catego" &  _
             "ryID)) CT  ON CT.[CategoryID] = dbo.Categories.[CategoryID]"
         Me.SelectConflictUpdatedRowsCommand.CommandType = Global.System.Data.CommandType.Text
         Me.SelectConflictUpdatedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CategoryID", Global.System.Data.SqlDbType.Int))
-        Me.SelectIncrementalInsertsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalInsertsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalInsertsCommand.CommandText = "IF @sync_initialized = 0 SELECT dbo.Categories.[CategoryID], [CategoryName], [De" &  _
             "scription], [Picture], [LastEditDate], [CreationDate] FROM dbo.Categories LEFT O" &  _
             "UTER JOIN CHANGETABLE(CHANGES dbo.Categories, @sync_last_received_anchor) CT ON " &  _
@@ -111,7 +111,7 @@ Public Class CategoriesSyncAdapter
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_client_id_binary", Global.System.Data.SqlDbType.VarBinary))
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.BigInt))
-        Me.SelectIncrementalDeletesCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalDeletesCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalDeletesCommand.CommandText = "IF @sync_initialized > 0  BEGIN SELECT CT.[CategoryID] FROM CHANGETABLE(CHANGES " &  _
             "dbo.Categories, @sync_last_received_anchor) CT WHERE (CT.SYS_CHANGE_OPERATION = " &  _
             "'D' AND CT.SYS_CHANGE_VERSION <= @sync_new_received_anchor AND (CT.SYS_CHANGE_CO" &  _
@@ -125,7 +125,7 @@ Public Class CategoriesSyncAdapter
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_client_id_binary", Global.System.Data.SqlDbType.VarBinary))
-        Me.SelectIncrementalUpdatesCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalUpdatesCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalUpdatesCommand.CommandText = "IF @sync_initialized > 0  BEGIN SELECT dbo.Categories.[CategoryID], [CategoryNam" &  _
             "e], [Description], [Picture], [LastEditDate], [CreationDate] FROM dbo.Categories" &  _
             " JOIN CHANGETABLE(CHANGES dbo.Categories, @sync_last_received_anchor) CT ON CT.[" &  _

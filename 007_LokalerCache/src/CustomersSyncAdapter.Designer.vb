@@ -9,7 +9,7 @@ Public Class CustomersSyncAdapter
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Sub InitializeCommands()
-        Me.InsertCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.InsertCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.InsertCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) INSERT INTO dbo.Customers ([Cust" &  _
             "omerID], [CompanyName], [ContactName], [ContactTitle], [Address], [City], [Regio" &  _
             "n], [PostalCode], [Country], [Phone], [Fax], [LastEditDate], [CreationDate]) VAL" &  _
@@ -39,7 +39,7 @@ Public Class CustomersSyncAdapter
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.InsertCommand.Parameters.Add(param)
         Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
-        Me.DeleteCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.DeleteCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.DeleteCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) DELETE dbo.Customers FROM " &  _
             "dbo.Customers JOIN CHANGETABLE(VERSION dbo.Customers, ([CustomerID]), (@Customer" &  _
             "ID)) CT  ON CT.[CustomerID] = dbo.Customers.[CustomerID] WHERE (@sync_force_writ" &  _
@@ -58,7 +58,7 @@ Public Class CustomersSyncAdapter
         param = New Global.System.Data.SqlClient.SqlParameter("@sync_row_count", Global.System.Data.SqlDbType.Int)
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.DeleteCommand.Parameters.Add(param)
-        Me.UpdateCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.UpdateCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.UpdateCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) UPDATE dbo.Customers SET [C" &  _
             "ompanyName] = @CompanyName, [ContactName] = @ContactName, [ContactTitle] = @Cont" &  _
             "actTitle, [Address] = @Address, [City] = @City, [Region] = @Region, [PostalCode]" &  _
@@ -93,14 +93,14 @@ Public Class CustomersSyncAdapter
         param = New Global.System.Data.SqlClient.SqlParameter("@sync_row_count", Global.System.Data.SqlDbType.Int)
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.UpdateCommand.Parameters.Add(param)
-        Me.SelectConflictDeletedRowsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectConflictDeletedRowsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectConflictDeletedRowsCommand.CommandText = "SELECT CT.[CustomerID], CT.SYS_CHANGE_CONTEXT, CT.SYS_CHANGE_VERSION FROM CHANGET" &  _
             "ABLE(CHANGES dbo.Customers, @sync_last_received_anchor) CT WHERE (CT.[CustomerID" &  _
             "] = @CustomerID AND CT.SYS_CHANGE_OPERATION = 'D')"
         Me.SelectConflictDeletedRowsCommand.CommandType = Global.System.Data.CommandType.Text
         Me.SelectConflictDeletedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectConflictDeletedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.NChar))
-        Me.SelectConflictUpdatedRowsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectConflictUpdatedRowsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectConflictUpdatedRowsCommand.CommandText = "SELECT dbo.Customers.[CustomerID], [CompanyName], [ContactName], [ContactTitle], " &  _
             "[Address], [City], [Region], [PostalCode], [Country], [Phone], [Fax], [LastEditDa" &  _
             "te], [CreationDate], CT.SYS_CHANGE_CONTEXT, CT.SYS_CHANGE_VERSION FROM dbo.Custom" &  _
@@ -108,7 +108,7 @@ Public Class CustomersSyncAdapter
             "N CT.[CustomerID] = dbo.Customers.[CustomerID]"
         Me.SelectConflictUpdatedRowsCommand.CommandType = Global.System.Data.CommandType.Text
         Me.SelectConflictUpdatedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@CustomerID", Global.System.Data.SqlDbType.NChar))
-        Me.SelectIncrementalInsertsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalInsertsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalInsertsCommand.CommandText = "IF @sync_initialized = 0 SELECT dbo.Customers.[CustomerID], [CompanyName], [Conta" &  _
             "ctName], [ContactTitle], [Address], [City], [Region], [PostalCode], [Country], [" &  _
             "Phone], [Fax], [LastEditDate], [CreationDate] FROM dbo.Customers LEFT OUTER JOIN" &  _
@@ -130,7 +130,7 @@ Public Class CustomersSyncAdapter
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_client_id_binary", Global.System.Data.SqlDbType.VarBinary))
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.BigInt))
-        Me.SelectIncrementalDeletesCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalDeletesCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalDeletesCommand.CommandText = "IF @sync_initialized > 0  BEGIN SELECT CT.[CustomerID] FROM CHANGETABLE(CHANGES d" &  _
             "bo.Customers, @sync_last_received_anchor) CT WHERE (CT.SYS_CHANGE_OPERATION = 'D'" &  _
             " AND CT.SYS_CHANGE_VERSION <= @sync_new_received_anchor AND (CT.SYS_CHANGE_CONTE" &  _
@@ -144,7 +144,7 @@ Public Class CustomersSyncAdapter
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_client_id_binary", Global.System.Data.SqlDbType.VarBinary))
-        Me.SelectIncrementalUpdatesCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalUpdatesCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalUpdatesCommand.CommandText = "IF @sync_initialized > 0  BEGIN SELECT dbo.Customers.[CustomerID], [CompanyName]," &  _
             " [ContactName], [ContactTitle], [Address], [City], [Region], [PostalCode], [Count" &  _
             "ry], [Phone], [Fax], [LastEditDate], [CreationDate] FROM dbo.Customers JOIN CHANG" &  _

@@ -9,7 +9,7 @@ Public Class OrdersSyncAdapter
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Sub InitializeCommands()
-        Me.InsertCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.InsertCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.InsertCommand.CommandText = " SET IDENTITY_INSERT dbo.Orders ON ;WITH CHANGE_TRACKING_CONTEXT (@sync_client_i" &  _
             "d_binary) INSERT INTO dbo.Orders ([OrderID], [CustomerID], [EmployeeID], [OrderD" &  _
             "ate], [RequiredDate], [ShippedDate], [ShipVia], [Freight], [ShipName], [ShipAddr" &  _
@@ -44,7 +44,7 @@ Public Class OrdersSyncAdapter
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.InsertCommand.Parameters.Add(param)
         Me.InsertCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
-        Me.DeleteCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.DeleteCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.DeleteCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) DELETE dbo.Orders FROM db" &  _
             "o.Orders JOIN CHANGETABLE(VERSION dbo.Orders, ([OrderID]), (@OrderID)) CT  ON CT" &  _
             ".[OrderID] = dbo.Orders.[OrderID] WHERE (@sync_force_write = 1 OR CT.SYS_CHANGE_" &  _
@@ -63,7 +63,7 @@ Public Class OrdersSyncAdapter
         param = New Global.System.Data.SqlClient.SqlParameter("@sync_row_count", Global.System.Data.SqlDbType.Int)
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.DeleteCommand.Parameters.Add(param)
-        Me.UpdateCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.UpdateCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.UpdateCommand.CommandText = ";WITH CHANGE_TRACKING_CONTEXT (@sync_client_id_binary) UPDATE dbo.Orders SET [Cu" &  _
             "stomerID] = @CustomerID, [EmployeeID] = @EmployeeID, [OrderDate] = @OrderDate, [" &  _
             "RequiredDate] = @RequiredDate, [ShippedDate] = @ShippedDate, [ShipVia] = @ShipVi" &  _
@@ -102,14 +102,14 @@ Public Class OrdersSyncAdapter
         param = New Global.System.Data.SqlClient.SqlParameter("@sync_row_count", Global.System.Data.SqlDbType.Int)
         param.Direction = Global.System.Data.ParameterDirection.Output
         Me.UpdateCommand.Parameters.Add(param)
-        Me.SelectConflictDeletedRowsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectConflictDeletedRowsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectConflictDeletedRowsCommand.CommandText = "SELECT CT.[OrderID], CT.SYS_CHANGE_CONTEXT, CT.SYS_CHANGE_VERSION FROM CHANGETAB" &  _
             "LE(CHANGES dbo.Orders, @sync_last_received_anchor) CT WHERE (CT.[OrderID] = @Ord" &  _
             "erID AND CT.SYS_CHANGE_OPERATION = 'D')"
         Me.SelectConflictDeletedRowsCommand.CommandType = Global.System.Data.CommandType.Text
         Me.SelectConflictDeletedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectConflictDeletedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@OrderID", Global.System.Data.SqlDbType.Int))
-        Me.SelectConflictUpdatedRowsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectConflictUpdatedRowsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectConflictUpdatedRowsCommand.CommandText = "SELECT dbo.Orders.[OrderID], [CustomerID], [EmployeeID], [OrderDate], [RequiredD" &  _
             "ate], [ShippedDate], [ShipVia], [Freight], [ShipName], [ShipAddress], [ShipCity]" &  _
             ", [ShipRegion], [ShipPostalCode], [ShipCountry], [LastEditDate], [CreationDate]," &  _
@@ -118,7 +118,7 @@ Public Class OrdersSyncAdapter
             "derID]"
         Me.SelectConflictUpdatedRowsCommand.CommandType = Global.System.Data.CommandType.Text
         Me.SelectConflictUpdatedRowsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@OrderID", Global.System.Data.SqlDbType.Int))
-        Me.SelectIncrementalInsertsCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalInsertsCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalInsertsCommand.CommandText = "IF @sync_initialized = 0 SELECT dbo.Orders.[OrderID], [CustomerID], [EmployeeID]" &  _
             ", [OrderDate], [RequiredDate], [ShippedDate], [ShipVia], [Freight], [ShipName], " &  _
             "[ShipAddress], [ShipCity], [ShipRegion], [ShipPostalCode], [ShipCountry], [LastE" &  _
@@ -141,7 +141,7 @@ Public Class OrdersSyncAdapter
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_client_id_binary", Global.System.Data.SqlDbType.VarBinary))
         Me.SelectIncrementalInsertsCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.BigInt))
-        Me.SelectIncrementalDeletesCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalDeletesCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalDeletesCommand.CommandText = "IF @sync_initialized > 0  BEGIN SELECT CT.[OrderID] FROM CHANGETABLE(CHANGES dbo" &  _
             ".Orders, @sync_last_received_anchor) CT WHERE (CT.SYS_CHANGE_OPERATION = 'D' AND" &  _
             " CT.SYS_CHANGE_VERSION <= @sync_new_received_anchor AND (CT.SYS_CHANGE_CONTEXT I" &  _
@@ -155,7 +155,7 @@ Public Class OrdersSyncAdapter
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_last_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_new_received_anchor", Global.System.Data.SqlDbType.BigInt))
         Me.SelectIncrementalDeletesCommand.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@sync_client_id_binary", Global.System.Data.SqlDbType.VarBinary))
-        Me.SelectIncrementalUpdatesCommand = CType(New Global.System.Data.SqlClient.SqlCommand(), Global.System.Data.IDbCommand)
+        Me.SelectIncrementalUpdatesCommand = New Global.System.Data.SqlClient.SqlCommand()
         Me.SelectIncrementalUpdatesCommand.CommandText = "IF @sync_initialized > 0  BEGIN SELECT dbo.Orders.[OrderID], [CustomerID], [Empl" &  _
             "oyeeID], [OrderDate], [RequiredDate], [ShippedDate], [ShipVia], [Freight], [Ship" &  _
             "Name], [ShipAddress], [ShipCity], [ShipRegion], [ShipPostalCode], [ShipCountry]," &  _
