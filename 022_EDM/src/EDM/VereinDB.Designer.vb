@@ -97,10 +97,10 @@ Public Class Fahrzeuge
     Inherits Global.System.Data.Objects.DataClasses.EntityObject
 
     Public Shared Function CreateFahrzeuge(ByVal id As Integer, ByVal fahrzeugtyp As Integer) As Fahrzeuge
-        Dim fahrzeuge__ As Fahrzeuge = New Fahrzeuge()
-        fahrzeuge__.Id = id
-        fahrzeuge__.Fahrzeugtyp = fahrzeugtyp
-        Return fahrzeuge__
+        Dim fahrzeuge As Fahrzeuge = New Fahrzeuge()
+        fahrzeuge.Id = id
+        fahrzeuge.Fahrzeugtyp = fahrzeugtyp
+        Return fahrzeuge
     End Function
 
     <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=true, IsNullable:=false),  _
@@ -286,11 +286,11 @@ Public Class sysdiagrams
     Inherits Global.System.Data.Objects.DataClasses.EntityObject
 
     Public Shared Function Createsysdiagrams(ByVal name As String, ByVal principal_id As Integer, ByVal diagram_id As Integer) As sysdiagrams
-        Dim sysdiagrams__ As sysdiagrams = New sysdiagrams()
-        sysdiagrams__.name = name
-        sysdiagrams__.principal_id = principal_id
-        sysdiagrams__.diagram_id = diagram_id
-        Return sysdiagrams__
+        Dim sysdiagrams As sysdiagrams = New sysdiagrams()
+        sysdiagrams.name = name
+        sysdiagrams.principal_id = principal_id
+        sysdiagrams.diagram_id = diagram_id
+        Return sysdiagrams
     End Function
 
     <Global.System.Data.Objects.DataClasses.EdmScalarPropertyAttribute(EntityKeyProperty:=false, IsNullable:=false),  _
