@@ -21,7 +21,7 @@ Sub New()
 End Sub
 
    Private Sub Window_Loaded(ByVal sender As System.Object, ByVal e As System.Windows.RoutedEventArgs) Handles Me.Loaded
-       Dim northwindContext As New NORTHWINDEntities
+       Dim northwindContext As New NorthwindEntities
        Dim ordersViewSource = CType(Me.FindResource("OrdersViewSource"), CollectionViewSource)
 
        ' Including Order_Details fetches each order's line items with it, which the second grid
