@@ -32,45 +32,12 @@ namespace WinFormClient.NWService {
         [GeneratedCodeAttribute("System.Data.Services.Design", "1.0.0")]
         private DataServiceQuery<Territories> _Territories;
         
-        [DebuggerNonUserCode()]
-        private static void __ENCAddToList(object value) {
-            global::System.Collections.Generic.List<global::System.WeakReference> list = global::WinFormClient.NWService.NorthwindEntities.__ENCList;
-            bool lockTaken = false;
-            try {
-                global::System.Threading.Monitor.Enter(list, ref lockTaken);
-                if ((global::WinFormClient.NWService.NorthwindEntities.__ENCList.Count == global::WinFormClient.NWService.NorthwindEntities.__ENCList.Capacity)) {
-                    int num = 0;
-                    int num2 = (global::WinFormClient.NWService.NorthwindEntities.__ENCList.Count - 1);
-                    for (int i = 0; (i <= num2); i = (i + 1)) {
-                        global::System.WeakReference wr = global::WinFormClient.NWService.NorthwindEntities.__ENCList[i];
-                        if (wr.IsAlive) {
-                            if ((i != num)) {
-                                global::WinFormClient.NWService.NorthwindEntities.__ENCList[num] = global::WinFormClient.NWService.NorthwindEntities.__ENCList[i];
-                            }
-                            num = (num + 1);
-                        }
-                    }
-                    global::WinFormClient.NWService.NorthwindEntities.__ENCList.RemoveRange(num, (global::WinFormClient.NWService.NorthwindEntities.__ENCList.Count - num));
-                    global::WinFormClient.NWService.NorthwindEntities.__ENCList.Capacity = global::WinFormClient.NWService.NorthwindEntities.__ENCList.Count;
-                }
-                global::WinFormClient.NWService.NorthwindEntities.__ENCList.Add(new global::System.WeakReference(global::System.Runtime.CompilerServices.RuntimeHelpers.GetObjectValue(value)));
-            }
-            finally {
-                if (lockTaken) {
-                    global::System.Threading.Monitor.Exit(list);
-                }
-            }
-        }
-        
-        private static List<System.WeakReference> __ENCList = new List<System.WeakReference>();
-        
         [GeneratedCodeAttribute("System.Data.Services.Design", "1.0.0")]
         private static string ROOTNAMESPACE = typeof(NorthwindEntities).Namespace.Remove(typeof(NorthwindEntities).Namespace.LastIndexOf("NWService"));
         
         [GeneratedCodeAttribute("System.Data.Services.Design", "1.0.0")]
         public NorthwindEntities(global::System.Uri serviceRoot) : 
                 base(serviceRoot) {
-            __ENCAddToList(this);
             this.ResolveName = new global::System.Func<global::System.Type, string>(this.ResolveNameFromType);
             this.ResolveType = new global::System.Func<string, global::System.Type>(this.ResolveTypeFromName);
         }
