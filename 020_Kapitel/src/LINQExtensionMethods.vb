@@ -7,7 +7,7 @@ Module LINQExtensionMethods
 Function ToTraceString(query As IQueryable) As String
     ' Reflection lets any query type be passed. Types without a ToTraceString method yield an
     ' empty string.
-    Dim traceable = DirectCast(query.GetType().GetMethod("ToTraceString"), MethodInfo)
+    Dim traceable = query.GetType().GetMethod("ToTraceString")
     Return If(traceable IsNot Nothing, traceable.Invoke(query, Nothing).ToString(), "")
 End Function
 
