@@ -164,7 +164,7 @@ Public Class Form1
         listBox1.Items.Clear()
         For Each oseM As System.Data.Objects.ObjectStateEntry In ctx.ObjectStateManager.GetObjectStateEntries(EntityState.Modified)
             ' Only the first key value is shown, which assumes single-column keys.
-            listBox1.Items.Add("Änderung für: " & oseM.EntityKey.EntityContainerName & "." & oseM.EntityKey.EntitySetName.ToString & "." & oseM.EntityKey.EntityKeyValues.First.Key & " = " & oseM.EntityKey.EntityKeyValues.First.Value)
+            listBox1.Items.Add("Änderung für: " & oseM.EntityKey.EntityContainerName & "." & oseM.EntityKey.EntitySetName & "." & oseM.EntityKey.EntityKeyValues.First.Key & " = " & oseM.EntityKey.EntityKeyValues.First.Value)
             For i As Integer = 0 To oseM.CurrentValues.FieldCount - 1
                 ' OriginalValues and CurrentValues share the same field order, so the same index
                 ' gives before and after of one field.
