@@ -62,13 +62,13 @@ Public Class Mitglieder
         'Aufruf in der Form:
         ' dim Mitglied1 as Mitglieder = CreateMitglieder(vorname, nachname)
 
-        Dim dieserVerein As New Mitglieder()
+        Dim diesesMitglied As New Mitglieder()
 
         ' If Nachname is rejected, the exception leaves this method and no object is returned.
-        dieserVerein.Vorname = vorname
-        dieserVerein.Nachname = nachname
+        diesesMitglied.Vorname = vorname
+        diesesMitglied.Nachname = nachname
 
-        Return dieserVerein
+        Return diesesMitglied
 
     End Function
 
