@@ -236,8 +236,7 @@ Public Class Form1
         ' query per club.
         c.ContextOptions.LazyLoadingEnabled = False
 
-        Dim vereing = c.Vereine
-        For Each v As Vereine In vereing
+        For Each v As Vereine In c.Vereine
             MessageBox.Show(v.Name)
             v.VorsitzenderReference.Load()
             MessageBox.Show(v.Vorsitzender.Nachname)
