@@ -64,8 +64,7 @@ Namespace Daten2TableAdapters
             If (Me.ClearBeforeFill = true) Then
                 dataTable.Clear
             End If
-            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
-            Return returnValue
+            Return Me.Adapter.Fill(dataTable)
         End Function
     End Class
     
@@ -130,12 +129,11 @@ Namespace Daten2TableAdapters
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overridable Overloads Function Fill(ByVal dataTable As Daten2.RechnungsAbfrageDataTable, ByVal BestellNr As Integer) As Integer
-            Me.Adapter.SelectCommand.Parameters(0).Value = CType(BestellNr,Integer)
+            Me.Adapter.SelectCommand.Parameters(0).Value = BestellNr
             If (Me.ClearBeforeFill = true) Then
                 dataTable.Clear
             End If
-            Dim returnValue As Integer = Me.Adapter.Fill(dataTable)
-            Return returnValue
+            Return Me.Adapter.Fill(dataTable)
         End Function
     End Class
 End Namespace
