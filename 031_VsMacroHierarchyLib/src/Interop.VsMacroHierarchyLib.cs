@@ -61,7 +61,7 @@ namespace VsMacroHierarchyLib
             // The constructor only stores the container. m_ConnectionPoint and m_aEventSinkHelpers
             // stay null until Init runs.
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmp));
+            m_ConnectionPoint = tmp;
             // Each Init starts with an empty sink list, so sinks tracked before a second Init are
             // no longer held here.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -129,7 +129,7 @@ namespace VsMacroHierarchyLib
                         158});
             // As with the environment provider, both fields stay null until this Init runs.
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmp));
+            m_ConnectionPoint = tmp;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
