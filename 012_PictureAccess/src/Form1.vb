@@ -73,7 +73,7 @@ Public Class Form1
         If sFotoname = "" Then Return
 
         ' Instanzierung und Befüllung des Picturebox.Image; the copy needs no open stream.
-        Using ms As New FileStream(sFotoname, FileMode.Open, FileAccess.Read), bmp As New Bitmap(ms)
+        Using fs As New FileStream(sFotoname, FileMode.Open, FileAccess.Read), bmp As New Bitmap(fs)
             PictureBox1.Image = New Bitmap(bmp)
         End Using
 
