@@ -27,6 +27,17 @@ Public Class Part003Tests
     End Sub
 
     <Fact>
+    Public Sub Connect_FromAnOrdersShippedDate_ListsThatOrder()
+        Using f = Ui.Show(New StoredProcedure.Form1())
+            Ui.Find(Of TextBox)(f, "TextBox1").Text = "20.6.1996"
+            Ui.Find(Of TextBox)(f, "TextBox2").Text = "12.11.1998"
+            Ui.Click(f, "Button1")
+            Dim grid = Ui.Find(Of DataGridView)(f, "DataGridView1")
+            Assert.Equal({1, 2, 3, 4}, grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("OrderID").Value)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Connect_WithUnreadableDate_ThrowsBeforeConnecting()
         Using f = Ui.Show(New StoredProcedure.Form1())
             Ui.Find(Of TextBox)(f, "TextBox1").Text = "gestern"

@@ -42,6 +42,7 @@ Friend Module Catalog
         Using command As New SQLiteCommand("PRAGMA foreign_keys = ON", connection)
             command.ExecuteNonQuery()
         End Using
+        connection.BindFunction(New SQLiteFunctionAttribute("DATETIME", 2, FunctionType.Collation), New DateTimeCollation())
         EntityFramework.BindFunctions(connection)
         Return connection
     End Function

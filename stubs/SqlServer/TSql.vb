@@ -41,6 +41,21 @@ Friend Class Token
     End Function
 End Class
 
+''' <summary>The collation DATETIME (bound on each database connection): datetime texts in SQL Server's order, where a
+''' date alone is its midnight ('1996-06-20' = '1996-06-20 00:00:00', the form a DateTime parameter is bound in).</summary>
+Friend Class DateTimeCollation
+    Inherits SQLiteFunction
+
+    Public Overrides Function Compare(param1 As String, param2 As String) As Integer
+        Return String.CompareOrdinal(Full(param1), Full(param2))
+    End Function
+
+    Private Shared Function Full(value As String) As String
+        Const Midnight = "0000-00-00 00:00:00.000"
+        Return If(value.Length = 10 OrElse value.Length = 19, value & Midnight.Substring(value.Length), value)
+    End Function
+End Class
+
 Friend Module TSql
     ''' <summary>T-SQL functions with their SQLite form, built from the arguments' texts.</summary>
     Public ReadOnly Functions As New Dictionary(Of String, Func(Of List(Of String), String))(StringComparer.OrdinalIgnoreCase) From {
@@ -73,7 +88,7 @@ Friend Module TSql
     Private ReadOnly Rewrites As New List(Of Action(Of List(Of Token))) From {
         AddressOf NationalStrings, AddressOf SchemaPrefixes, AddressOf EntityFramework.Rewrite, AddressOf TableHints,
         AddressOf Session.BrokerRewrite, AddressOf Top,
-        AddressOf Identity, AddressOf MaxLengths, AddressOf GlobalVariables, AddressOf FunctionCalls, AddressOf Concatenation,
+        AddressOf Identity, AddressOf DateTimeColumns, AddressOf MaxLengths, AddressOf GlobalVariables, AddressOf FunctionCalls, AddressOf Concatenation,
         AddressOf ChangeTracking.Rewrite
     }
 
@@ -154,6 +169,16 @@ Friend Module TSql
             Dim last = If(i + 1 < tokens.Count AndAlso tokens(i + 1).Is("("), Close(tokens, i + 1), i)
             tokens.RemoveRange(i, last - i + 1)
             tokens(i - 1).Text = "INTEGER"
+        Next
+    End Sub
+
+    ' CREATE/ALTER TABLE: datetime -> datetime COLLATE DATETIME, so that its texts compare as dates (DateTimeCollation)
+    Private Sub DateTimeColumns(tokens As List(Of Token))
+        If tokens.Count < 2 OrElse Not tokens(0).Is("CREATE", "ALTER") OrElse Not tokens(1).Is("TABLE") Then Return
+        For i = tokens.Count - 1 To 1 Step -1
+            If {"datetime", "smalldatetime"}.Contains(tokens(i).Identifier, StringComparer.OrdinalIgnoreCase) AndAlso Not tokens(i - 1).Is("AS") Then
+                tokens.Insert(i + 1, New Token With {.Kind = TokenKind.Word, .Text = "COLLATE DATETIME", .Before = " "})
+            End If
         Next
     End Sub
 
