@@ -188,6 +188,27 @@ Public Class Part007Tests
     End Sub
 
     <Fact>
+    Public Sub ProductDeletedInGrid_IsGoneFromTheCacheOnSave_ThenFromTheServer()
+        Run(Server, "INSERT INTO Products (ProductName, Discontinued) VALUES (@p0, 0)", "Restposten")
+        Dim id = CInt(Scalar(Server, "SELECT ProductID FROM Products WHERE ProductName = @p0", "Restposten"))
+        Try
+            Using f = Ui.Show(New LokalerCache.Form1())
+                Ui.Click(f, "button1")
+                Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+                Row(f, id).Selected = True
+                ' The Delete key on the selected row, as a user deletes it.
+                grid.GetType().GetMethod("ProcessDeleteKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Delete})
+                Ui.Click(f, "button2")
+                Assert.Equal(0, CInt(Scalar(Client, "SELECT COUNT(*) FROM Products WHERE ProductID = @p0", id)))
+                Ui.Click(f, "button4")
+            End Using
+            Assert.Equal(0, CInt(Scalar(Server, "SELECT COUNT(*) FROM Products WHERE ProductID = @p0", id)))
+        Finally
+            Run(Server, "DELETE FROM Products WHERE ProductID = @p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SavedEdit_IsUploadedByABidirectionalSyncAfterADownloadOnlyOne()
         Remember(6, "UnitsInStock")
         Using f = Ui.Show(New LokalerCache.Form1())

@@ -5,7 +5,8 @@
 ' triggers on T. WITH CHANGE_TRACKING_CONTEXT (@c) <statement> runs the statement with that context (Session.Statement
 ' hands it here). Rewritten in queries (Rewrite, among TSql's rewrites): CHANGETABLE(CHANGES T, @anchor),
 ' CHANGETABLE(VERSION T, (keys), (values)), CHANGE_TRACKING_CURRENT_VERSION(), CHANGE_TRACKING_MIN_VALID_VERSION(id),
-' OBJECT_ID(name), and T-SQL's joined UPDATE T SET ... FROM ... and DELETE T FROM ... (as WHERE rowid IN (SELECT ...)).
+' OBJECT_ID(name), T-SQL's joined UPDATE T SET ... FROM ... and DELETE T FROM ... (as WHERE rowid IN (SELECT ...)),
+' and DELETE T WHERE ... (as DELETE FROM T WHERE ...).
 
 Friend Module ChangeTracking
     ''' <summary>Whether Session.Statement hands the statement to Run.</summary>
@@ -115,7 +116,8 @@ Friend Module ChangeTracking
                ") k LEFT JOIN " & ct & " c ON " & String.Join(" AND ", keys.Select(Function(k) "c." & k & " = k." & k)) & ")"
     End Function
 
-    ''' <summary>UPDATE T SET ... FROM ... and DELETE T FROM ...: T's rows that the FROM clause finds.</summary>
+    ''' <summary>UPDATE T SET ... FROM ... and DELETE T FROM ...: T's rows that the FROM clause finds; DELETE T WHERE ...
+    ''' gets its FROM.</summary>
     Private Sub JoinedChange(tokens As List(Of Token))
         If tokens.Count < 4 OrElse Not tokens(0).Is("UPDATE", "DELETE") OrElse tokens(1).Is("FROM") Then Return
         Dim depth = 0, from = -1
@@ -124,7 +126,10 @@ Friend Module ChangeTracking
             If tokens(i).Is(")") Then depth -= 1
             If depth = 0 AndAlso tokens(i).Is("FROM") Then from = i : Exit For
         Next
-        If from < 0 Then Return
+        If from < 0 Then
+            If tokens(0).Is("DELETE") Then tokens.Insert(1, Word("FROM", " ")) ' DELETE T WHERE ...: SQLite needs the FROM
+            Return
+        End If
         Dim target = tokens(1).ToString().Trim()
         Dim rows = Word("WHERE rowid IN (SELECT " & target & ".rowid " & TSql.Join(tokens.Skip(from)) & ")", " ")
         tokens.RemoveRange(from, tokens.Count - from)
