@@ -209,6 +209,20 @@ Public Class Part007Tests
     End Sub
 
     <Fact>
+    Public Sub ProductWithOrdersDeletedInGrid_TheServerRefusesIt_AndTheSyncGoesOn()
+        Using f = Ui.Show(New LokalerCache.Form1())
+            Ui.Click(f, "button1")
+            Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+            Row(f, 1).Selected = True
+            grid.GetType().GetMethod("ProcessDeleteKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Delete})
+            Ui.Click(f, "button2")
+            Ui.Click(f, "button4")
+            Assert.Equal("TotalChangesDownloaded : 0", Items(f).Last())
+        End Using
+        Assert.Equal(1, CInt(Scalar(Server, "SELECT COUNT(*) FROM Products WHERE ProductID = 1")))
+    End Sub
+
+    <Fact>
     Public Sub SavedEdit_IsUploadedByABidirectionalSyncAfterADownloadOnlyOne()
         Remember(6, "UnitsInStock")
         Using f = Ui.Show(New LokalerCache.Form1())

@@ -58,7 +58,9 @@ Namespace Microsoft.Synchronization.Data.Server
         End Function
 
         ''' <summary>Applies the client's changes with the adapter's commands. A row the server changed since the
-        ''' client's anchor is left as the server has it (@sync_row_count 0): the download brings it to the client.</summary>
+        ''' client's anchor is left as the server has it (@sync_row_count 0): the download brings it to the client.
+        ''' A row the server refuses (a foreign key, say) is passed over, as the library's default action Continue
+        ''' does, and the session goes on with the other rows.</summary>
         Friend Overrides Sub ApplyChanges(tableName As String, changes As SyncChanges, session As SyncSession)
             Dim adapter = Find(tableName)
             Dim progress As New SyncTableProgress()
@@ -66,7 +68,10 @@ Namespace Microsoft.Synchronization.Data.Server
                 Dim run = Sub(command As IDbCommand, rows As DataTable)
                               For Each row As DataRow In rows.Rows
                                   Bind(command, session, row)
-                                  command.ExecuteNonQuery()
+                                  Try
+                                      command.ExecuteNonQuery()
+                                  Catch ex As Common.DbException
+                                  End Try
                               Next
                           End Sub
                 run(adapter.InsertCommand, changes.Inserts)
