@@ -66,6 +66,13 @@ Public Class Part007Tests
         Return Ui.Find(Of DataGridView)(f, "dataGridView1").Rows.Cast(Of DataGridViewRow).Single(Function(r) Not r.IsNewRow AndAlso CInt(r.Cells("ProductID").Value) = id)
     End Function
 
+    ''' <summary>Selects the product's row and presses the Delete key on it, as a user deletes it.</summary>
+    Private Shared Sub DeleteInGrid(f As Form, id As Integer)
+        Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
+        Row(f, id).Selected = True
+        grid.GetType().GetMethod("ProcessDeleteKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Delete})
+    End Sub
+
     Private Shared Function Names(f As Form) As List(Of String)
         Return Ui.Find(Of DataGridView)(f, "dataGridView1").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("ProductName").Value)).ToList()
     End Function
@@ -194,10 +201,7 @@ Public Class Part007Tests
         Try
             Using f = Ui.Show(New LokalerCache.Form1())
                 Ui.Click(f, "button1")
-                Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
-                Row(f, id).Selected = True
-                ' The Delete key on the selected row, as a user deletes it.
-                grid.GetType().GetMethod("ProcessDeleteKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Delete})
+                DeleteInGrid(f, id)
                 Ui.Click(f, "button2")
                 Assert.Equal(0, CInt(Scalar(Client, "SELECT COUNT(*) FROM Products WHERE ProductID = @p0", id)))
                 Ui.Click(f, "button4")
@@ -212,9 +216,7 @@ Public Class Part007Tests
     Public Sub ProductWithOrdersDeletedInGrid_TheServerRefusesIt_AndTheSyncGoesOn()
         Using f = Ui.Show(New LokalerCache.Form1())
             Ui.Click(f, "button1")
-            Dim grid = Ui.Find(Of DataGridView)(f, "dataGridView1")
-            Row(f, 1).Selected = True
-            grid.GetType().GetMethod("ProcessDeleteKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Delete})
+            DeleteInGrid(f, 1)
             Ui.Click(f, "button2")
             Ui.Click(f, "button4")
             Assert.Equal("TotalChangesDownloaded : 0", Items(f).Last())
